@@ -1,0 +1,66 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents CheckBoxAutoNext1 As System.Windows.Forms.CheckBox
+    Friend WithEvents RadioButton12 As System.Windows.Forms.RadioButton
+    Friend WithEvents RBJumpTo5 As System.Windows.Forms.RadioButton
+    Friend WithEvents RBJumpTo4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RBJumpTo3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RBJumpNone As System.Windows.Forms.RadioButton
+    Friend WithEvents LinkLabelHelp As System.Windows.Forms.LinkLabel
+    Friend WithEvents RadioButtonMarginBlack As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonMarginWhite As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonMarginColor As System.Windows.Forms.RadioButton
+    Friend WithEvents ButtonMarginColorSelect As System.Windows.Forms.Button
+    Friend WithEvents TextBoxMarginColor As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox15 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBoxGridColor As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonGridColorSelect As System.Windows.Forms.Button
+    Friend WithEvents RadioButtonGridColor As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonGridLavender As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonGridViolet As System.Windows.Forms.RadioButton
+    Friend WithEvents LabelWF1 As System.Windows.Forms.Label
+    Friend WithEvents LabelWF2 As System.Windows.Forms.Label
+    Friend WithEvents LabelWF4 As System.Windows.Forms.Label
+    Friend WithEvents LabelWF5 As System.Windows.Forms.Label
+    Friend WithEvents LabelWF6 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxFolder As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxFileName As System.Windows.Forms.TextBox
+    Friend WithEvents NUDQuality As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GroupBox22 As System.Windows.Forms.GroupBox
+    Friend WithEvents CBDataClear As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolTipAngleRough As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipFineMM As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipFineUL As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipTrimRough As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipFineUM As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipFineUR As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipFineML As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipFineMR As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipFineBR As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipFineBM As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipFineBL As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipDivide As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTipDivideZoom As System.Windows.Forms.ToolTip
+    Friend WithEvents ButtonSave2 As System.Windows.Forms.Button
+    Friend WithEvents CBToolTipEnabled As System.Windows.Forms.CheckBox
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents GroupBox24 As System.Windows.Forms.GroupBox
+    Friend WithEvents CheckBoxClearSetting As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBoxFileName2 As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox23 As System.Windows.Forms.GroupBox
+    Friend WithEvents TextBoxRectcolor3 As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonRectcolor3select As System.Windows.Forms.Button
+    Friend WithEvents RBrectcolor3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RBrectcolor3orange As System.Windows.Forms.RadioButton
+    Friend WithEvents RBrectcolor3cyan As System.Windows.Forms.RadioButton
+    Friend WithEvents ButtonSave4 As System.Windows.Forms.Button
+
+End Class
