@@ -26,7 +26,7 @@ Partial Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim ver As OperatingSystem = Environment.OSVersion
         ' Only NT-family Windows is accepted. "このOSには対応していません" means "This OS is not supported."
-        If ver.Platform <> PlatformID.Win32NT Then
+        If ver.Platform <> PlatformID.Win32NT And ver.Platform <> PlatformID.Unix Then
             MsgBox("このOSには対応していません")
             Me.Close()
         End If

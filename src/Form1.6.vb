@@ -266,9 +266,6 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Dim TempEndPosX As Integer
-    Dim TempEndPosY As Integer
-
     ''' <summary>
     ''' Dragging here moves the top-left corner while the bottom and right edges stay where they
     ''' are. MouseMove only counts while the left button is held.

@@ -3,14 +3,6 @@ Option Explicit On
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim tempdivide2 As Bitmap
-    Dim tempdivide3 As Bitmap
-    Dim tempdivide4 As Bitmap
-    Dim CurrentDivBorder2 As Integer
-    Dim CurrentDivBorder3 As Integer
-    Dim CurrentDivBorder4 As Integer
-    Dim MousePosDivideCalc As Integer
-
 #Region "Divide"
 
     ''' <summary>

@@ -1,8 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim tempdivide5 As Bitmap
-
 
 #Region "分割機能"
 

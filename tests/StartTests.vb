@@ -1,0 +1,30 @@
+Public Class StartTests
+    <Fact>
+    Public Sub StartShowsStep1Only()
+        Run(Sub()
+                Dim form = Start()
+                Assert.True(form.Visible)
+                Assert.Equal("kujira", form.Text)
+                Assert.Equal(1, form.TabControl1.TabPages.Count)
+                Assert.Same(form.TabPage1, form.TabControl1.SelectedTab)
+                Assert.Equal("Step1: 設定・読込", form.TabPage1.Text)
+                Assert.False(form.ButtonNext1.Enabled)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DroppedPictureIsShownAndNextLeadsToStep2()
+        Run(Sub()
+                Dim file = MakePicture(NewFolder(), "scan01", 800, 600)
+                Dim form = Start()
+                Drop(form, file)
+                Assert.Equal("kujira  " & file, form.Text)
+                Assert.Equal(New Size(800, 600), form.PictureBoxPreview.Image.Size)
+                Assert.True(form.ButtonNext1.Enabled)
+
+                form.ButtonNext1.PerformClick()
+                Assert.Equal(2, form.TabControl1.TabPages.Count)
+                Assert.Same(form.TabPage2, form.TabControl1.SelectedTab)
+            End Sub)
+    End Sub
+End Class
