@@ -235,6 +235,7 @@ Partial Public Class Form1
                 End If
             End If
         End If
+        tempfilename = tempfilename.Replace("\", Path.DirectorySeparatorChar)
 
 
         ' Existence is checked on the final name with its extension, so a same-named file in

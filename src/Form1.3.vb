@@ -213,6 +213,7 @@ Partial Public Class Form1
             ' 指定したフォルダにテキスト指定したファイル名で保存
             savefilename = Me.TextBoxFolder.Text + "\" + Me.TextBoxFileName2.Text + Me.filename + Me.TextBoxFileName.Text
         End If
+        savefilename = savefilename.Replace("\", System.IO.Path.DirectorySeparatorChar)
 
         '【2.3.2.4】
         If Me.RBBMP.Checked Then
