@@ -65,8 +65,8 @@ Partial Public Class Form1
                 If NUDBorder4.Value > NUDBorder2.Value + 6 Then
                     NUDBorder3.Value = NUDBorder2.Value + Int((NUDBorder4.Value - NUDBorder2.Value) / 2)
                 Else
-                    If NUDBorder1.Value > workimg5.Width - 10 Then
-                        NUDBorder1.Value = workimg5.Width - 10
+                    If NUDBorder2.Value > workimg5.Width - 10 Then
+                        NUDBorder2.Value = workimg5.Width - 10
                     End If
                     ' Cuts 3 and 4 are spread in thirds of what lies right of cut 2; width 1000
                     ' and cut 2 at 700 give 800 and 900.
