@@ -117,8 +117,12 @@ Partial Public Class Form1
         Labelworkimg3width.Text = workimg3.Width & " pixels"
         PictureBoxMM.Focus()
 
+        RemoveHandler NUDStartXFine.ValueChanged, AddressOf NUDStartXFine_ValueChanged
+        RemoveHandler NUDStartYFine.ValueChanged, AddressOf NUDStartYFine_ValueChanged
         NUDStartXFine.Minimum = 1
         NUDStartYFine.Minimum = 1
+        AddHandler NUDStartXFine.ValueChanged, AddressOf NUDStartXFine_ValueChanged
+        AddHandler NUDStartYFine.ValueChanged, AddressOf NUDStartYFine_ValueChanged
         NUDHeightFine.Minimum = 1
         NUDWidthFine.Minimum = 1
         ' The handler is detached while the panel is resized here, so PanelFine_SizeChanged does
