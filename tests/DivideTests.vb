@@ -31,4 +31,49 @@ Public Class DivideTests
                 Assert.Equal(800, widths.Sum())
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EachNumberingStyleNamesTheStrips()
+        Run(Sub()
+                Dim form = AtStep6(NewFolder())
+                form.CBDataClear.Checked = False
+                form.RBPNG.Checked = True
+                form.RBFolderName.Checked = True
+                form.RBSaveSame.Checked = True
+                form.ComboBoxDivNoX.SelectedIndex = 1
+                Dim styles = {({"_1", "_2"}), ({"_a", "_b"}), ({"_A", "_B"}), ({"_X1", "_X2"})}
+                For style = 0 To 3
+                    Dim outFolder = NewFolder()
+                    form.TextBoxFolder.Text = outFolder
+                    form.ComboBoxNumbering.SelectedIndex = style
+                    form.ButtonSave6.PerformClick()
+                    Dim names = Directory.GetFiles(outFolder).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal)
+                    Assert.Equal(styles(style).Select(Function(suffix) "scan01" & suffix & ".png"), names)
+                Next
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CutsAreKeptApartAndInsideThePicture()
+        Run(Sub()
+                Dim form = AtStep6(NewFolder())
+                form.ComboBoxDivNoX.SelectedIndex = 1
+                form.NUDBorder1.Value = 800
+                Assert.Equal(799D, form.NUDBorder1.Value)
+
+                form.ComboBoxDivNoX.SelectedIndex = 4
+                form.NUDBorder1.Value = form.NUDBorder2.Value - 5
+                Assert.Equal(form.NUDBorder2.Value - 20, form.NUDBorder1.Value)
+                form.NUDBorder3.Value = form.NUDBorder4.Value - 5
+                Assert.Equal(form.NUDBorder4.Value - 20, form.NUDBorder3.Value)
+                form.NUDBorder4.Value = form.NUDBorder3.Value + 5
+                Assert.Equal(form.NUDBorder3.Value + 20, form.NUDBorder4.Value)
+
+                ' 設定クリア leaves every cut at 1, which the next split takes as unset and spreads evenly.
+                Answer(Sub() form.ButtonDivideClear.PerformClick(), DialogResult.Yes)
+                Assert.Equal(0, form.ComboBoxDivNoX.SelectedIndex)
+                form.ComboBoxDivNoX.SelectedIndex = 4
+                Assert.Equal({160D, 320D, 480D, 640D}, {form.NUDBorder1.Value, form.NUDBorder2.Value, form.NUDBorder3.Value, form.NUDBorder4.Value})
+            End Sub)
+    End Sub
 End Class

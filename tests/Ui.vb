@@ -5,6 +5,16 @@ Imports System.Runtime.ExceptionServices
 Imports System.Threading
 
 <Assembly: CollectionBehavior(CollectionBehavior.CollectionPerAssembly)>
+<Assembly: AssemblyFixture(GetType(UiThreadEnd))>
+
+''' <summary>Lets the UI thread end before the test process does.</summary>
+Public NotInheritable Class UiThreadEnd
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.Finish()
+    End Sub
+End Class
 
 ''' <summary>
 ''' Test helper. Each test's steps run on one STA thread, the thread that owns the forms as the
@@ -36,6 +46,9 @@ Friend Module Ui
                       Try
                           File.Delete(IniPath)
                           body()
+                      Catch ex As StackOverflowException
+                          ' Rethrown as it is, it would stop the whole run instead of failing this test.
+                          failure = ExceptionDispatchInfo.Capture(New InvalidOperationException("stack overflow", ex))
                       Catch ex As Exception
                           failure = ExceptionDispatchInfo.Capture(ex)
                       Finally
@@ -47,6 +60,11 @@ Friend Module Ui
                   End Sub)
         If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("the UI thread is still busy, likely behind an unanswered modal window")
         If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    Public Sub Finish()
+        steps.CompleteAdding()
+        If uiThread IsNot Nothing Then uiThread.Join(TimeSpan.FromSeconds(10))
     End Sub
 
     Public ReadOnly Property IniPath As String
