@@ -5,8 +5,7 @@ Public Class DialogTests
     Public Sub SavingWithDataClearReturnsToABlankStep1()
         Run(Sub()
                 Dim form = Start()
-                Drop(form, MakePicture(NewFolder(), "scan01", 800, 600))
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, MakePicture(NewFolder(), "scan01", 800, 600))
                 form.ButtonSave2.PerformClick()
 
                 Assert.Equal("kujira", form.Text)

@@ -5,8 +5,7 @@ Public Class DivideTests
     Private Function AtStep6(folder As String) As Form1
         Dim form = Start()
         form.RBJumpTo6.Checked = True
-        Drop(form, MakePicture(folder, "scan01", 800, 600))
-        form.ButtonNext1.PerformClick()
+        OpenAndNext(form, MakePicture(folder, "scan01", 800, 600))
         Return form
     End Function
 

@@ -9,8 +9,7 @@ Public Class SaveTests
                 Dim form = Start()
                 form.RBPNG.Checked = True
                 form.TextBoxFileName2.Text = "s_"
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
                 form.ButtonRotate090.PerformClick()
                 form.ButtonSave2.PerformClick()
 
@@ -35,8 +34,7 @@ Public Class SaveTests
                 form.TextBoxFolder.Text = outFolder
                 form.RBSaveSame.Checked = True
                 form.RBJumpTo6.Checked = True
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
                 form.ComboBoxDivNoX.SelectedIndex = 2
                 form.ComboBoxNumbering.SelectedIndex = 2
                 form.ButtonSave6.PerformClick()
@@ -61,8 +59,7 @@ Public Class SaveTests
                 Dim form = Start()
                 form.RBJPG.Checked = True
                 form.RBJumpTo5.Checked = True
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
                 form.ButtonSave5.PerformClick()
 
                 Dim saved = Path.Combine(folder, "scan01_kujira.jpg")
@@ -82,8 +79,7 @@ Public Class SaveTests
                 IO.File.WriteAllText(saved, "old")
                 Dim form = Start()
                 form.CBDataClear.Checked = False
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
 
                 Dim question As String = Nothing
                 Answer(Sub() form.ButtonSave2.PerformClick(), DialogResult.Cancel, Sub(box) question = MessageOf(box))

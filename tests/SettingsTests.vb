@@ -10,8 +10,7 @@ Public Class SettingsTests
                 form.CBDataClear.Checked = False
                 form.RBJPG.Checked = True
                 form.TextBoxFileName.Text = "_x"
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
                 form.NumericUpDownAngle.Value = 12.5D
                 form.Close()
 
@@ -20,8 +19,7 @@ Public Class SettingsTests
                 Assert.False(form.RBBMP.Checked)
                 Assert.Equal("_x", form.TextBoxFileName.Text)
                 Assert.Equal(0D, form.NumericUpDownAngle.Value)
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
                 Assert.Equal(12.5D, form.NumericUpDownAngle.Value)
             End Sub)
     End Sub
@@ -33,13 +31,11 @@ Public Class SettingsTests
                 ' データをクリア… ticked at close clears the angle before it is written.
                 Dim form = Start()
                 form.CheckBoxClearSetting.Checked = False
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
                 form.NumericUpDownAngle.Value = 12.5D
                 form.Close()
                 form = Start()
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
                 Assert.Equal(0D, form.NumericUpDownAngle.Value)
 
                 ' 前回の…をクリア ticked leaves a written angle unused.
@@ -48,8 +44,7 @@ Public Class SettingsTests
                 form.CheckBoxClearSetting.Checked = True
                 form.Close()
                 form = Start()
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
                 Assert.Equal(0D, form.NumericUpDownAngle.Value)
             End Sub)
     End Sub
@@ -62,8 +57,7 @@ Public Class SettingsTests
                 form.CheckBoxClearSetting.Checked = False
                 form.CBDataClear.Checked = False
                 form.RBJumpTo6.Checked = True
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
                 form.ComboBoxDivNoX.SelectedIndex = 2
                 form.NUDBorder1.Value = 300
                 form.ComboBoxNumbering.SelectedIndex = 3
@@ -73,8 +67,7 @@ Public Class SettingsTests
 
                 form = Start()
                 Assert.True(form.RBJumpTo6.Checked)
-                Drop(form, file)
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, file)
                 Assert.Equal(2, form.ComboBoxDivNoX.SelectedIndex)
                 Assert.Equal(300D, form.NUDBorder1.Value)
                 Assert.Equal(3, form.ComboBoxNumbering.SelectedIndex)

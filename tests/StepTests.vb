@@ -1,10 +1,9 @@
 Public Class StepTests
     Private Shared ReadOnly Green As Integer = Color.FromArgb(0, 128, 0).ToArgb()
 
-    ''' <summary>Opens an 800x600 picture and goes on to step 2.</summary>
-    Private Shared Function AtStep2(form As Form1) As Form1
-        Drop(form, MakePicture(NewFolder(), "scan01", 800, 600))
-        form.ButtonNext1.PerformClick()
+    ''' <summary>Opens an 800x600 picture and presses 次へ: step 2, or the step the jump option names.</summary>
+    Private Shared Function OpenScan(form As Form1) As Form1
+        OpenAndNext(form, MakePicture(NewFolder(), "scan01", 800, 600))
         Return form
     End Function
 
@@ -17,7 +16,7 @@ Public Class StepTests
         Run(Sub()
                 Dim form = Start()
                 form.RadioButtonMarginBlack.Checked = True
-                AtStep2(form)
+                OpenScan(form)
 
                 form.NumericUpDownStep.Value = 100
                 form.ButtonRight.PerformClick()
@@ -39,7 +38,7 @@ Public Class StepTests
     <Fact>
     Public Sub Step3ShearWidensByHeightTimesPercent()
         Run(Sub()
-                Dim form = AtStep2(Start())
+                Dim form = OpenScan(Start())
                 form.ButtonNext2.PerformClick()
                 form.NUDPara.Value = 10
 
@@ -56,7 +55,7 @@ Public Class StepTests
         Run(Sub()
                 Dim form = Start()
                 form.RBJumpTo4.Checked = True
-                AtStep2(form)
+                OpenScan(form)
                 form.NumericUpDownWidth.Value = 300
                 form.NumericUpDownHeight.Value = 200
                 form.NumericUpDownStartX.Value = 11
@@ -76,7 +75,7 @@ Public Class StepTests
         Run(Sub()
                 Dim form = Start()
                 form.RBJumpTo5.Checked = True
-                AtStep2(form)
+                OpenScan(form)
                 form.NUDWidthFine.Value = 780
                 form.NUDHeightFine.Value = 590
                 form.NUDStartXFine.Value = 11
@@ -96,8 +95,7 @@ Public Class StepTests
                 Dim folder = NewFolder()
                 Dim form = Start()
                 form.RBJumpTo5.Checked = True
-                Drop(form, MakePicture(folder, "scan01", 800, 600))
-                form.ButtonNext1.PerformClick()
+                OpenAndNext(form, MakePicture(folder, "scan01", 800, 600))
 
                 Dim message As String = Nothing
                 Answer(Sub() Drop(form.GBtrim, MakePicture(folder, "fits", 790, 595)), DialogResult.OK, Sub(box) message = MessageOf(box))
@@ -121,7 +119,7 @@ Public Class StepTests
         Run(Sub()
                 Dim form = Start()
                 form.RBJumpTo4.Checked = True
-                AtStep2(form)
+                OpenScan(form)
                 Assert.Equal(4, form.TabControl1.TabPages.Count)
 
                 form.ButtonBack4.PerformClick()

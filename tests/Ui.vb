@@ -88,6 +88,12 @@ Friend Module Ui
         GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {args})
     End Sub
 
+    ''' <summary>Drops a picture on the window and presses 次へ.</summary>
+    Public Sub OpenAndNext(form As Form1, file As String)
+        Drop(form, file)
+        form.ButtonNext1.PerformClick()
+    End Sub
+
     Public Sub ClickLink(link As LinkLabel)
         Dim args As New LinkLabelLinkClickedEventArgs(link.Links(0))
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, New Object() {args})
