@@ -597,6 +597,7 @@ Partial Public Class Form1
     ''' Only tab 1 stays after this. Pages are removed from the last to the second.
     ''' </summary>
     Private Sub removetabpage()
+        TabControl1.SelectedIndex = 0
         TabControl1.TabPages.Remove(TabPage6)
         TabControl1.TabPages.Remove(TabPage5)
         TabControl1.TabPages.Remove(TabPage4)

@@ -27,4 +27,21 @@ Public Class StartTests
                 Assert.Same(form.TabPage2, form.TabControl1.SelectedTab)
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PictureDroppedOnALaterStepStartsOverAtStep1()
+        Run(Sub()
+                Dim folder = NewFolder()
+                Dim form = Start()
+                OpenAndNext(form, MakePicture(folder, "scan01", 800, 600))
+                form.ButtonNext2.PerformClick()
+                Dim second = MakePicture(folder, "scan02", 640, 480)
+                Drop(form, second)
+
+                Assert.Equal(1, form.TabControl1.TabPages.Count)
+                Assert.Same(form.TabPage1, form.TabControl1.SelectedTab)
+                Assert.Equal("kujira  " & second, form.Text)
+                Assert.Equal(New Size(640, 480), form.PictureBoxPreview.Image.Size)
+            End Sub)
+    End Sub
 End Class
