@@ -534,7 +534,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub LinkLabelHelp_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabelHelp.LinkClicked
-        Process.Start("http://help.example/top/kujirahelp.html")
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", "http://help.example/top/kujirahelp.html")
+        Else
+            Process.Start("http://help.example/top/kujirahelp.html")
+        End If
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked

@@ -22,6 +22,10 @@ Public Class FormAbout
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         ' Process.Start hands the address to the shell, which opens it in the default browser.
-        System.Diagnostics.Process.Start("http://hoshizora-works.example/")
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", "http://hoshizora-works.example/")
+        Else
+            System.Diagnostics.Process.Start("http://hoshizora-works.example/")
+        End If
     End Sub
 End Class

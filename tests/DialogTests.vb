@@ -1,3 +1,4 @@
+Imports System.IO
 Imports System.Reflection
 
 Public Class DialogTests
@@ -40,6 +41,30 @@ Public Class DialogTests
                 Assert.All(tips, Sub(tip) Assert.False(tip.Active))
                 form.CBToolTipEnabled.Checked = True
                 Assert.All(tips, Sub(tip) Assert.True(tip.Active))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LinksHandTheirAddressesToTheDesktop()
+        Run(Sub()
+                ' A stand-in xdg-open, first on the PATH, writes down each address it is handed.
+                Dim folder = NewFolder()
+                Dim opened = Path.Combine(folder, "opened.txt")
+                Dim script = Path.Combine(folder, "xdg-open")
+                File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" >> '" & opened & "'" & vbLf)
+                Process.Start("chmod", "+x " & script).WaitForExit()
+                Environment.SetEnvironmentVariable("PATH", folder & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+
+                Dim form = Start()
+                ClickLink(form.LinkLabelHelp)
+                Answer(Sub() ClickLink(form.LinkLabel1), DialogResult.OK, Sub(about) ClickLink(DirectCast(about, FormAbout).LinkLabel1))
+
+                Dim waited = Stopwatch.StartNew()
+                While (Not File.Exists(opened) OrElse File.ReadAllLines(opened).Length < 2) AndAlso waited.Elapsed.TotalSeconds < 10
+                    Threading.Thread.Sleep(100)
+                End While
+                Assert.Equal({"http://help.example/top/kujirahelp.html", "http://hoshizora-works.example/"}, File.ReadAllLines(opened).OrderBy(Function(line) line))
+                Assert.True(form.Visible)
             End Sub)
     End Sub
 End Class
