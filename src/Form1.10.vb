@@ -20,7 +20,7 @@ Partial Public Class Form1
             ' The ratio is image pixels per screen pixel, so dividing an image coordinate by it
             ' gives a preview coordinate. For example, a 2000-pixel-tall image in a 500-pixel
             ' panel gives 4, and image x 800 is drawn at 200.
-            Dim ratio5 As Single = workimg5.Height / (SplitContainer2.Panel1.Height - offset3Dborder)
+            Dim ratio5 As Single = workimg5.Height / (SplitContainer1.Panel1.Height - offset3Dborder)
             Dim zoomWidth As Int32 = Int(PanelDivideZoomMask.Width / ratio5)
             Dim zoomPosition As Int32 = Int(PanelDivideZoomMask.HorizontalScroll.Value / ratio5)
             ' This is the horizontal gap on each side of the centred image. It is added to every x
@@ -278,16 +278,16 @@ Partial Public Class Form1
 
             Case Keys.Right
                 ' Index 0 has no borders, so the arrows do nothing. Otherwise they move the
-                ' selected border by one image pixel.
+                ' selected border by one image pixel, stopping at the box's Minimum and Maximum.
                 If ComboBoxDivNoX.SelectedIndex <> 0 Then
                     If RBBorder1.Checked Then
-                        NUDBorder1.Value += 1
+                        NUDBorder1.Value = Math.Min(NUDBorder1.Value + 1, NUDBorder1.Maximum)
                     ElseIf RBBorder2.Checked Then
-                        NUDBorder2.Value += 1
+                        NUDBorder2.Value = Math.Min(NUDBorder2.Value + 1, NUDBorder2.Maximum)
                     ElseIf RBBorder3.Checked Then
-                        NUDBorder3.Value += 1
+                        NUDBorder3.Value = Math.Min(NUDBorder3.Value + 1, NUDBorder3.Maximum)
                     ElseIf RBBorder4.Checked Then
-                        NUDBorder4.Value += 1
+                        NUDBorder4.Value = Math.Min(NUDBorder4.Value + 1, NUDBorder4.Maximum)
                     End If
                 End If
                 e.IsInputKey = True
@@ -295,13 +295,13 @@ Partial Public Class Form1
             Case Keys.Left
                 If ComboBoxDivNoX.SelectedIndex <> 0 Then
                     If RBBorder1.Checked Then
-                        NUDBorder1.Value -= 1
+                        NUDBorder1.Value = Math.Max(NUDBorder1.Value - 1, NUDBorder1.Minimum)
                     ElseIf RBBorder2.Checked Then
-                        NUDBorder2.Value -= 1
+                        NUDBorder2.Value = Math.Max(NUDBorder2.Value - 1, NUDBorder2.Minimum)
                     ElseIf RBBorder3.Checked Then
-                        NUDBorder3.Value -= 1
+                        NUDBorder3.Value = Math.Max(NUDBorder3.Value - 1, NUDBorder3.Minimum)
                     ElseIf RBBorder4.Checked Then
-                        NUDBorder4.Value -= 1
+                        NUDBorder4.Value = Math.Max(NUDBorder4.Value - 1, NUDBorder4.Minimum)
                     End If
                 End If
                 e.IsInputKey = True

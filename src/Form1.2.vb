@@ -249,10 +249,12 @@ Partial Public Class Form1
 
 
         'Window Size & Loprd.Location
-        sw.WriteLine(Me.Left)
-        sw.WriteLine(Me.Top)
-        sw.WriteLine(Me.Width)
-        sw.WriteLine(Me.Height)
+        ' A minimized window stands off screen at a placeholder size, so its normal place is kept.
+        Dim place As Rectangle = If(Me.WindowState = FormWindowState.Minimized, Me.RestoreBounds, Me.Bounds)
+        sw.WriteLine(place.Left)
+        sw.WriteLine(place.Top)
+        sw.WriteLine(place.Width)
+        sw.WriteLine(place.Height)
 
         'tab1
         sw.WriteLine("tab1")

@@ -573,8 +573,9 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub PictureBoxPreview_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxPreview.MouseUp
-        ' XButton1 is the first side button of the mouse.
-        If e.Button = System.Windows.Forms.MouseButtons.XButton1 Then ' マウスサイドのボタン１が押された時
+        ' XButton1 is the first side button of the mouse. Like the keys above, it does nothing
+        ' until an image is loaded.
+        If e.Button = System.Windows.Forms.MouseButtons.XButton1 AndAlso Not Me.Text = "kujira" Then ' マウスサイドのボタン１が押された時
             Me.JumpSelect()
         End If
     End Sub
@@ -626,11 +627,11 @@ Partial Public Class Form1
     End Sub
     Private Sub PBAngleRough_MouseWheel(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBAngleRough.MouseWheel
         ' Scrolling the wheel down increases the angle and scrolling up decreases it, 0.1 degree
-        ' per notch. Setting Value past the control's Minimum or Maximum throws.
+        ' per notch, stopping at the control's Minimum and Maximum, past which setting Value throws.
         If e.Delta < 0 Then
-            Me.NumericUpDownAngle.Value += 0.1
+            Me.NumericUpDownAngle.Value = Math.Min(Me.NumericUpDownAngle.Value + 0.1D, Me.NumericUpDownAngle.Maximum)
         ElseIf e.Delta > 0 Then
-            Me.NumericUpDownAngle.Value += -0.1
+            Me.NumericUpDownAngle.Value = Math.Max(Me.NumericUpDownAngle.Value - 0.1D, Me.NumericUpDownAngle.Minimum)
         End If
     End Sub
     Private Sub NumericUpDownAngle_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownAngle.ValueChanged
@@ -716,16 +717,16 @@ Partial Public Class Form1
 #Region "移動"
 #Region "上下左右押された時の処理"
     Private Sub ButtonUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonUp.Click
-        Me.NumericUpDownY.Value += Me.NumericUpDownStep.Value
+        Me.NumericUpDownY.Value = Math.Min(Me.NumericUpDownY.Value + Me.NumericUpDownStep.Value, Me.NumericUpDownY.Maximum)
     End Sub
     Private Sub ButtonDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonDown.Click
-        Me.NumericUpDownY.Value -= Me.NumericUpDownStep.Value
+        Me.NumericUpDownY.Value = Math.Max(Me.NumericUpDownY.Value - Me.NumericUpDownStep.Value, Me.NumericUpDownY.Minimum)
     End Sub
     Private Sub ButtonLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonLeft.Click
-        Me.NumericUpDownX.Value -= Me.NumericUpDownStep.Value
+        Me.NumericUpDownX.Value = Math.Max(Me.NumericUpDownX.Value - Me.NumericUpDownStep.Value, Me.NumericUpDownX.Minimum)
     End Sub
     Private Sub ButtonRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonRight.Click
-        Me.NumericUpDownX.Value += Me.NumericUpDownStep.Value
+        Me.NumericUpDownX.Value = Math.Min(Me.NumericUpDownX.Value + Me.NumericUpDownStep.Value, Me.NumericUpDownX.Maximum)
     End Sub
 #End Region
 #Region "x,yの変更処理"

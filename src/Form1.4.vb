@@ -84,19 +84,19 @@ Partial Public Class Form1
 
     Private Sub PBAngleRough_PreviewKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles PBAngleRough.PreviewKeyDown
         ' IsInputKey = True makes the arrow keys reach this control instead of moving focus. Each
-        ' press shifts X or Y by NumericUpDownStep.
+        ' press shifts X or Y by NumericUpDownStep, stopping at the box's Minimum and Maximum.
         Select Case e.KeyCode
             Case Keys.Up
-                NumericUpDownY.Value = NumericUpDownY.Value + NumericUpDownStep.Value
+                NumericUpDownY.Value = Math.Min(NumericUpDownY.Value + NumericUpDownStep.Value, NumericUpDownY.Maximum)
                 e.IsInputKey = True
             Case Keys.Down
-                NumericUpDownY.Value = NumericUpDownY.Value - NumericUpDownStep.Value
+                NumericUpDownY.Value = Math.Max(NumericUpDownY.Value - NumericUpDownStep.Value, NumericUpDownY.Minimum)
                 e.IsInputKey = True
             Case Keys.Right
-                NumericUpDownX.Value = NumericUpDownX.Value + NumericUpDownStep.Value
+                NumericUpDownX.Value = Math.Min(NumericUpDownX.Value + NumericUpDownStep.Value, NumericUpDownX.Maximum)
                 e.IsInputKey = True
             Case Keys.Left
-                NumericUpDownX.Value = NumericUpDownX.Value - NumericUpDownStep.Value
+                NumericUpDownX.Value = Math.Max(NumericUpDownX.Value - NumericUpDownStep.Value, NumericUpDownX.Minimum)
                 e.IsInputKey = True
         End Select
 

@@ -176,7 +176,7 @@ Partial Public Class Form1
         filesave4dash()
     End Sub
     Private Sub filesave4dash()
-        If NumericUpDownHeight.Value = 0 Or NumericUpDownWidth.Value = 0 Then
+        If NumericUpDownHeight.Value = 1 Or NumericUpDownWidth.Value = 1 Then
             selectall4()
         End If
         Dim r As Rectangle
@@ -273,12 +273,12 @@ Partial Public Class Form1
         PictureBoxUL.MouseWheel, PictureBoxUM.MouseWheel, PictureBoxUR.MouseWheel,
         PictureBoxML.MouseWheel, PictureBoxMM.MouseWheel, PictureBoxMR.MouseWheel,
         PictureBoxBL.MouseWheel, PictureBoxBM.MouseWheel, PictureBoxBR.MouseWheel
-        ' Each wheel event turns the image by 0.02 degrees whatever its delta; rolling towards the
-        ' user increases the angle.
+        ' Each wheel event turns the image by 0.02 degrees whatever its delta, stopping at the
+        ' box's Minimum and Maximum; rolling towards the user increases the angle.
         If e.Delta < 0 Then
-            NumericUpDownAngleFine.Value += 0.02
+            NumericUpDownAngleFine.Value = Math.Min(NumericUpDownAngleFine.Value + 0.02D, NumericUpDownAngleFine.Maximum)
         ElseIf e.Delta > 0 Then
-            NumericUpDownAngleFine.Value += -0.02
+            NumericUpDownAngleFine.Value = Math.Max(NumericUpDownAngleFine.Value - 0.02D, NumericUpDownAngleFine.Minimum)
         End If
     End Sub
 

@@ -219,7 +219,7 @@ Partial Public Class Form1
                 'Shell32でファイルの詳細情報を取得する（ここでは寸法）
                 If oscheck = "xp" Then
                     det1 = fo.GetDetailsOf(fitem, 26)
-                ElseIf oscheck = "7or8" Or "10" Then
+                ElseIf oscheck = "7or8" Or oscheck = "10" Then
                     det1 = fo.GetDetailsOf(fitem, 31)
                 End If
 

@@ -158,13 +158,13 @@ Partial Public Class Form1
         PanelDivideZoomMask.Update()
         Dim i As Integer = PanelDivideZoomMask.HorizontalScroll.Value
         ' Steps 50 px per wheel notch in either direction. The value is clamped to 0 and to the
-        ' preview width minus the panel width.
+        ' preview width minus the panel width, which is taken as 0 when the preview is narrower.
         If e.Delta > 0 Then
             i -= 50
             If i < 0 Then i = 0
         Else
             i += 50
-            If i > PictureBoxDivideZoom.Width - PanelDivideZoomMask.Width Then i = PictureBoxDivideZoom.Width - PanelDivideZoomMask.Width
+            If i > PictureBoxDivideZoom.Width - PanelDivideZoomMask.Width Then i = Math.Max(PictureBoxDivideZoom.Width - PanelDivideZoomMask.Width, 0)
         End If
         ' The same value is set twice. Leave the repeat in, because one assignment can leave the
         ' bar's thumb out of step with the content.
@@ -192,7 +192,7 @@ Partial Public Class Form1
             If i < 0 Then i = 0
         Else
             i += 50
-            If i > PictureBoxDivideZoom.Width - PanelDivideZoomMask.Width Then i = PictureBoxDivideZoom.Width - PanelDivideZoomMask.Width
+            If i > PictureBoxDivideZoom.Width - PanelDivideZoomMask.Width Then i = Math.Max(PictureBoxDivideZoom.Width - PanelDivideZoomMask.Width, 0)
         End If
         PanelDivideZoomMask.HorizontalScroll.Value = i
         PanelDivideZoomMask.HorizontalScroll.Value = i

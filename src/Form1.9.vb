@@ -206,13 +206,11 @@ Partial Public Class Form1
 
 #Region "項目コントロール"
     ''' <summary>
-    ''' Selecting cut 1 here goes through RBBorder_CheckedChanged, which may scroll and redraw
-    ''' before the clamping below. Assigning Value inside this handler raises ValueChanged again,
+    ''' Selecting cut 1 here goes through RBBorder_CheckedChanged, which may scroll and redraw, so
+    ''' it follows the clamping. Assigning Value inside this handler raises ValueChanged again,
     ''' and the nested call re-checks and redraws before this one continues.
     ''' </summary>
     Private Sub NUDBorder1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDBorder1.ValueChanged
-        RBBorder1.Checked = True
-
         ' Clamping applies only when TabDispTill is 6; otherwise the value is used as entered.
         If TabDispTill = 6 Then
             ' Width - 1 leaves at least one pixel column to the right of the cut.
@@ -230,6 +228,7 @@ Partial Public Class Form1
                 NUDBorder1.Value = 1
             End If
         End If
+        RBBorder1.Checked = True
 
 
         ' Index n selects an (n + 1)-strip layout, which uses cuts 1 to n. Cut 1 therefore affects
@@ -247,22 +246,19 @@ Partial Public Class Form1
     End Sub
 
     Private Sub NUDBorder2_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDBorder2.ValueChanged
-        RBBorder2.Checked = True
-
         If TabDispTill = 6 Then
             If NUDBorder2.Value >= workimg5.Width - 1 Then
                 NUDBorder2.Value = workimg5.Width - 1
             End If
             ' Cut 2 keeps 20 px below cut 3 only when cut 3 is in use (index 3 or more), and 20 px
-            ' above cut 1 otherwise.
-            If NUDBorder2.Value >= NUDBorder3.Value - 20 Then
-                If ComboBoxDivNoX.SelectedIndex >= 3 Then
-                    NUDBorder2.Value = NUDBorder3.Value - 20
-                End If
+            ' above cut 1 otherwise, though never past the last column but one.
+            If NUDBorder2.Value >= NUDBorder3.Value - 20 And ComboBoxDivNoX.SelectedIndex >= 3 Then
+                NUDBorder2.Value = NUDBorder3.Value - 20
             ElseIf NUDBorder2.Value <= NUDBorder1.Value + 20 Then
-                NUDBorder2.Value = NUDBorder1.Value + 20
+                NUDBorder2.Value = Math.Min(NUDBorder1.Value + 20, workimg5.Width - 1)
             End If
         End If
+        RBBorder2.Checked = True
 
 
         ' Only layouts that use cut 2 are redrawn.
@@ -277,21 +273,17 @@ Partial Public Class Form1
     End Sub
 
     Private Sub NUDBorder3_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NUDBorder3.ValueChanged
-        RBBorder3.Checked = True
-
-
         If TabDispTill = 6 Then
             If NUDBorder3.Value >= workimg5.Width - 1 Then
                 NUDBorder3.Value = workimg5.Width - 1
             End If
-            If NUDBorder3.Value >= NUDBorder4.Value - 20 Then
-                If ComboBoxDivNoX.SelectedIndex >= 4 Then
-                    NUDBorder3.Value = NUDBorder4.Value - 20
-                End If
+            If NUDBorder3.Value >= NUDBorder4.Value - 20 And ComboBoxDivNoX.SelectedIndex >= 4 Then
+                NUDBorder3.Value = NUDBorder4.Value - 20
             ElseIf NUDBorder3.Value <= NUDBorder2.Value + 20 Then
-                NUDBorder3.Value = NUDBorder2.Value + 20
+                NUDBorder3.Value = Math.Min(NUDBorder2.Value + 20, workimg5.Width - 1)
             End If
         End If
+        RBBorder3.Checked = True
 
 
         If ComboBoxDivNoX.SelectedIndex = 3 Then

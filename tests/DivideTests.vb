@@ -53,12 +53,27 @@ Public Class DivideTests
     End Sub
 
     <Fact>
+    Public Sub WheelOverASplitNarrowerThanItsPanelKeepsTheScrollAtTheStart()
+        Run(Sub()
+                Dim form = Start()
+                form.RBJumpTo6.Checked = True
+                OpenAndNext(form, MakePicture(NewFolder(), "scan01", 300, 900))
+                Raise(form.PictureBoxDivide, "OnMouseWheel", New HandledMouseEventArgs(MouseButtons.None, 0, 10, 10, -120))
+                Raise(form.PictureBoxDivideZoom, "OnMouseWheel", New HandledMouseEventArgs(MouseButtons.None, 0, 10, 10, -120))
+                Assert.Equal(0, form.PanelDivideZoomMask.HorizontalScroll.Value)
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CutsAreKeptApartAndInsideThePicture()
         Run(Sub()
                 Dim form = AtStep6(NewFolder())
                 form.ComboBoxDivNoX.SelectedIndex = 1
                 form.NUDBorder1.Value = 800
                 Assert.Equal(799D, form.NUDBorder1.Value)
+                form.NUDBorder1.Value = 1
+                Raise(form.PictureBoxDivide, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Left))
+                Assert.Equal(1D, form.NUDBorder1.Value)
 
                 form.ComboBoxDivNoX.SelectedIndex = 4
                 form.NUDBorder1.Value = form.NUDBorder2.Value - 5
@@ -73,6 +88,25 @@ Public Class DivideTests
                 Assert.Equal(0, form.ComboBoxDivNoX.SelectedIndex)
                 form.ComboBoxDivNoX.SelectedIndex = 4
                 Assert.Equal({160D, 320D, 480D, 640D}, {form.NUDBorder1.Value, form.NUDBorder2.Value, form.NUDBorder3.Value, form.NUDBorder4.Value})
+
+                ' A later cut left at 1 by 設定クリア does not free the cut before it from the one below.
+                Answer(Sub() form.ButtonDivideClear.PerformClick(), DialogResult.Yes)
+                form.ComboBoxDivNoX.SelectedIndex = 2
+                form.NUDBorder2.Value = form.NUDBorder1.Value - 100
+                Assert.Equal(form.NUDBorder1.Value + 20, form.NUDBorder2.Value)
+                form.NUDBorder1.Value = form.NUDBorder2.Value + 50
+                Assert.Equal(form.NUDBorder2.Value - 20, form.NUDBorder1.Value)
+                form.ComboBoxDivNoX.SelectedIndex = 3
+                form.NUDBorder3.Value = form.NUDBorder2.Value - 100
+                Assert.Equal(form.NUDBorder2.Value + 20, form.NUDBorder3.Value)
+
+                ' Near the right edge that 20 px gap gives way to the picture's last column but one.
+                form.ComboBoxDivNoX.SelectedIndex = 1
+                form.NUDBorder1.Value = 790
+                form.ComboBoxDivNoX.SelectedIndex = 2
+                form.RBBorder2.Checked = True
+                Raise(form.PictureBoxDivide, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Left))
+                Assert.Equal(799D, form.NUDBorder2.Value)
             End Sub)
     End Sub
 End Class

@@ -9,6 +9,10 @@ Public Class StartTests
                 Assert.Same(form.TabPage1, form.TabControl1.SelectedTab)
                 Assert.Equal("Step1: 設定・読込", form.TabPage1.Text)
                 Assert.False(form.ButtonNext1.Enabled)
+
+                ' The mouse's forward button does nothing before a picture is open.
+                Raise(form.PictureBoxPreview, "OnMouseUp", New MouseEventArgs(MouseButtons.XButton1, 1, 10, 10, 0))
+                Assert.Equal(1, form.TabControl1.TabPages.Count)
             End Sub)
     End Sub
 

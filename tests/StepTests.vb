@@ -32,6 +32,15 @@ Public Class StepTests
 
                 form.NumericUpDownAngle.Value = 45
                 Assert.Equal(Color.Black.ToArgb(), PixelOf(form.PBAngleRough.Image, 2, 2))
+
+                ' Shift and angle stop at their boxes' limits, by button, arrow key or wheel.
+                form.NumericUpDownX.Value = 500
+                form.ButtonRight.PerformClick()
+                Raise(form.PBAngleRough, "OnPreviewKeyDown", New PreviewKeyDownEventArgs(Keys.Right))
+                Assert.Equal(500D, form.NumericUpDownX.Value)
+                form.NumericUpDownAngle.Value = 359.95D
+                Raise(form.PBAngleRough, "OnMouseWheel", New HandledMouseEventArgs(MouseButtons.None, 0, 10, 10, -120))
+                Assert.Equal(359.99D, form.NumericUpDownAngle.Value)
             End Sub)
     End Sub
 
@@ -76,6 +85,10 @@ Public Class StepTests
                 Dim form = Start()
                 form.RBJumpTo5.Checked = True
                 OpenScan(form)
+                form.NumericUpDownAngleFine.Value = -359.99D
+                Raise(form.PictureBoxMM, "OnMouseWheel", New HandledMouseEventArgs(MouseButtons.None, 0, 10, 10, 120))
+                Assert.Equal(-359.99D, form.NumericUpDownAngleFine.Value)
+                form.ButtonAngleResetFine.PerformClick()
                 form.NUDWidthFine.Value = 780
                 form.NUDHeightFine.Value = 590
                 form.NUDStartXFine.Value = 11

@@ -94,6 +94,11 @@ Friend Module Ui
         form.ButtonNext1.PerformClick()
     End Sub
 
+    ''' <summary>Raises a control's input event, such as OnMouseWheel or OnPreviewKeyDown, as a gesture does.</summary>
+    Public Sub Raise(target As Control, onEvent As String, args As EventArgs)
+        GetType(Control).GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {args})
+    End Sub
+
     Public Sub ClickLink(link As LinkLabel)
         Dim args As New LinkLabelLinkClickedEventArgs(link.Links(0))
         GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, New Object() {args})
