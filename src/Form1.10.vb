@@ -122,6 +122,9 @@ Partial Public Class Form1
 
         End If
 
+        PenZoom.Dispose()
+        PenBordeWite.Dispose()
+        PenBordercolor.Dispose()
     End Sub
 
     ''' <summary>

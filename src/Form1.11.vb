@@ -269,6 +269,7 @@ Partial Public Class Form1
                     If oFileDlg.ShowDialog() = DialogResult.OK Then
                         img.Save(oFileDlg.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
                     End If
+                    oFileDlg.Dispose()
                 ElseIf result = DialogResult.Cancel Then 'キャンセル
 
                 End If
@@ -294,6 +295,7 @@ Partial Public Class Form1
                     If oFileDlg.ShowDialog() = DialogResult.OK Then
                         img.Save(oFileDlg.FileName, System.Drawing.Imaging.ImageFormat.Png)
                     End If
+                    oFileDlg.Dispose()
                 ElseIf result = DialogResult.Cancel Then 'キャンセル
 
                 End If
@@ -344,6 +346,7 @@ Partial Public Class Form1
                     If oFileDlg.ShowDialog() = DialogResult.OK Then
                         img.Save(oFileDlg.FileName, JpgInfo, Eps)
                     End If
+                    oFileDlg.Dispose()
                 Else
 
                 End If

@@ -252,6 +252,7 @@ Partial Public Class Form1
                     If sfd.ShowDialog() = DialogResult.OK Then
                         img.Save(sfd.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
                     End If
+                    sfd.Dispose()
 
                 ElseIf res = DialogResult.Cancel Then
                     '「キャンセル」が選択されたとき
@@ -291,6 +292,7 @@ Partial Public Class Form1
                     If sfd.ShowDialog() = DialogResult.OK Then
                         img.Save(sfd.FileName, System.Drawing.Imaging.ImageFormat.Png)
                     End If
+                    sfd.Dispose()
 
                 ElseIf res = DialogResult.Cancel Then
                     '「キャンセル」が選択されたとき
@@ -352,6 +354,7 @@ Partial Public Class Form1
                     If sfd.ShowDialog() = DialogResult.OK Then
                         img.Save(sfd.FileName, CODEC, myEncoderParameters)
                     End If
+                    sfd.Dispose()
 
                 Else
                     '「キャンセル」が選択されたとき
@@ -711,6 +714,7 @@ Partial Public Class Form1
             For y = 20 To Me.PBAngleRough.Height Step 20
                 e.Graphics.DrawLine(myPen, 0, y, Me.PBAngleRough.Width, y)
             Next
+            myPen.Dispose()
         End If
 
     End Sub

@@ -222,6 +222,7 @@ Partial Public Class Form1
             End If
 
         End If
+        p.Dispose()
     End Sub
     ''' <summary>
     ''' Clicking or dragging in the overview scrolls the strip so the pointer position is centred.
@@ -316,6 +317,7 @@ Partial Public Class Form1
             For i2 As Integer = 20 To PBParaZoom.Width Step 20
                 e.Graphics.DrawLine(p, i2, 0, i2, PBParaZoom.Height)
             Next
+            p.Dispose()
         End If
     End Sub
 

@@ -75,6 +75,7 @@ Partial Public Class Form1
         '4ポイントの破線に設定
         g.DrawRectangle(p, sPosDispX, sPosDispY, ePosDispX - sPosDispX, ePosDispY - sPosDispY)
         g.Dispose()
+        p.Dispose()
     End Sub
     ''' <summary>
     ''' Redraws the dashed rectangle whenever the box repaints, so it survives covering and
@@ -86,6 +87,7 @@ Partial Public Class Form1
         p.DashPattern = New Single() {6, 3, 6, 3}
         '4ポイントの破線に設定
         e.Graphics.DrawRectangle(p, sPosDispX, sPosDispY, ePosDispX - sPosDispX, ePosDispY - sPosDispY)
+        p.Dispose()
     End Sub
 
     Private Sub Buttonnext4_Click(sender As Object, e As EventArgs) Handles ButtonNext4.Click
@@ -461,6 +463,7 @@ Partial Public Class Form1
                 '直線をひく
                 e.Graphics.DrawLine(p, 0, ii, PictureBoxUL.Width, ii)
             Next ii
+            p.Dispose()
         End If
     End Sub
 

@@ -80,6 +80,7 @@ Partial Public Class Form1
         Gra12.DrawLine(selectpen, 0, CSng(PictureBoxBR.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder), CSng(PictureBoxBR.Width + NUDStartXFine.Value - 1 + NUDWidthFine.Value - workimg3.Width - offset3Dborder), CSng(PictureBoxBR.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder))
         Gra12.DrawLine(selectpen, CSng(PictureBoxBR.Width + NUDStartXFine.Value - 1 + NUDWidthFine.Value - workimg3.Width - offset3Dborder), 0, CSng(PictureBoxBR.Width + NUDStartXFine.Value - 1 + NUDWidthFine.Value - workimg3.Width - offset3Dborder), CSng(PictureBoxBR.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder))
         Gra12.Dispose()
+        selectpen.Dispose()
     End Sub
 
     ''' <summary>
@@ -96,6 +97,7 @@ Partial Public Class Form1
 
         e.Graphics.DrawLine(selectpen, CSng(NUDStartXFine.Value - 1), CSng(NUDStartYFine.Value - 1), PictureBoxUL.Width, CSng(NUDStartYFine.Value - 1))
         e.Graphics.DrawLine(selectpen, CSng(NUDStartXFine.Value - 1), CSng(NUDStartYFine.Value - 1), CSng(NUDStartXFine.Value - 1), PictureBoxUL.Height)
+        selectpen.Dispose()
     End Sub
 
     Private Sub PictureBoxUM_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBoxUM.Paint
@@ -106,6 +108,7 @@ Partial Public Class Form1
         selectpen.DashPattern = New Single() {6, 3, 6, 3} 'パターンカスタマイズ
 
         e.Graphics.DrawLine(selectpen, 0, CSng(NUDStartYFine.Value - 1), PictureBoxUM.Width, CSng(NUDStartYFine.Value - 1))
+        selectpen.Dispose()
     End Sub
 
     Private Sub PictureBoxUR_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBoxUR.Paint
@@ -117,6 +120,7 @@ Partial Public Class Form1
 
         e.Graphics.DrawLine(selectpen, 0, CSng(NUDStartYFine.Value - 1), CSng(NUDStartXFine.Value - 1 + NUDWidthFine.Value + PictureBoxUR.Width - workimg3.Width - offset3Dborder), CSng(NUDStartYFine.Value - 1))
         e.Graphics.DrawLine(selectpen, CSng(NUDStartXFine.Value - 1 + NUDWidthFine.Value + PictureBoxUR.Width - workimg3.Width - offset3Dborder), CSng(NUDStartYFine.Value - 1), CSng(NUDStartXFine.Value - 1 + NUDWidthFine.Value + PictureBoxUR.Width - workimg3.Width - offset3Dborder), PictureBoxUR.Height)
+        selectpen.Dispose()
     End Sub
 
     Private Sub PictureBoxML_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBoxML.Paint
@@ -127,6 +131,7 @@ Partial Public Class Form1
         selectpen.DashPattern = New Single() {6, 3, 6, 3} 'パターンカスタマイズ
 
         e.Graphics.DrawLine(selectpen, CSng(NUDStartXFine.Value - 1), 0, CSng(NUDStartXFine.Value - 1), PictureBoxML.Height)
+        selectpen.Dispose()
     End Sub
 
     Private Sub PictureBoxMR_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBoxMR.Paint
@@ -137,6 +142,7 @@ Partial Public Class Form1
         selectpen.DashPattern = New Single() {6, 3, 6, 3} 'パターンカスタマイズ
 
         e.Graphics.DrawLine(selectpen, CSng(PictureBoxMR.Width + NUDStartXFine.Value - 1 + NUDWidthFine.Value - workimg3.Width - offset3Dborder), 0, CSng(PictureBoxMR.Width + NUDStartXFine.Value - 1 + NUDWidthFine.Value - workimg3.Width - offset3Dborder), PictureBoxMR.Height)
+        selectpen.Dispose()
     End Sub
 
     Private Sub PictureBoxBL_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBoxBL.Paint
@@ -148,6 +154,7 @@ Partial Public Class Form1
 
         e.Graphics.DrawLine(selectpen, CSng(NUDStartXFine.Value - 1), 0, CSng(NUDStartXFine.Value - 1), CSng(PictureBoxBL.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder))
         e.Graphics.DrawLine(selectpen, CSng(NUDStartXFine.Value - 1), CSng(PictureBoxBL.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder), PictureBoxBL.Width, CSng(PictureBoxBL.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder))
+        selectpen.Dispose()
     End Sub
 
     Private Sub PictureBoxBM_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBoxBM.Paint
@@ -159,6 +166,7 @@ Partial Public Class Form1
 
         e.Graphics.DrawLine(selectpen, 0, CSng(PictureBoxBM.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder), PictureBoxBM.Width, CSng(PictureBoxBM.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder))
 
+        selectpen.Dispose()
     End Sub
 
     Private Sub PictureBoxBR_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBoxBR.Paint
@@ -170,6 +178,7 @@ Partial Public Class Form1
 
         e.Graphics.DrawLine(selectpen, 0, CSng(PictureBoxBR.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder), CSng(PictureBoxBR.Width + NUDStartXFine.Value - 1 + NUDWidthFine.Value - workimg3.Width - offset3Dborder), CSng(PictureBoxBR.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder))
         e.Graphics.DrawLine(selectpen, CSng(PictureBoxBR.Width + NUDStartXFine.Value - 1 + NUDWidthFine.Value - workimg3.Width - offset3Dborder), 0, CSng(PictureBoxBR.Width + NUDStartXFine.Value - 1 + NUDWidthFine.Value - workimg3.Width - offset3Dborder), CSng(PictureBoxBR.Height + NUDStartYFine.Value - 1 + NUDHeightFine.Value - workimg3.Height - offset3Dborder))
+        selectpen.Dispose()
     End Sub
 
     ''' <summary>

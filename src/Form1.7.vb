@@ -245,6 +245,7 @@ Partial Public Class Form1
             e.Graphics.DrawLine(pen, 1, PictureBoxMM.Height - shift3 - shift2 - offset3Dborder, PictureBoxMM.Width - offset3Dborder, PictureBoxMM.Height - shift3 - shift2 - offset3Dborder)
 
         End If
+        pen.Dispose()
     End Sub
 
     Private Sub PanelFine_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles PanelFine.SizeChanged

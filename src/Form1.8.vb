@@ -120,6 +120,7 @@ Partial Public Class Form1
         Dim g As Graphics = PictureBoxDivideZoom.CreateGraphics
         g.DrawLine(p, MousePosDivideCalc, 0, MousePosDivideCalc, PictureBoxDivideZoom.Height)
         g.Dispose()
+        p.Dispose()
     End Sub
 
     Private Sub PictureBoxDivideZoom_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxDivideZoom.MouseUp
@@ -259,6 +260,8 @@ Partial Public Class Form1
         g.DrawImage(tempdivide2, NUDBorder1.Value + 3, 0, workimg5.Width - NUDBorder1.Value, pp * workimg5.Height)
         g.DrawLine(line2, tempdivide1.Width + 1, 0, tempdivide1.Width + 1, pp * workimg5.Height)
         g.Dispose()
+        line.Dispose()
+        line2.Dispose()
 
         PictureBoxDivideZoom.Size = New Size(workimg6.Width, workimg6.Height)
         PictureBoxDivideZoom.Image = workimg6
@@ -346,6 +349,8 @@ Partial Public Class Form1
         End If
 
         g.Dispose()
+        line.Dispose()
+        line2.Dispose()
 
         PictureBoxDivideZoom.Size = New Size(workimg6.Width, workimg6.Height)
         PictureBoxDivideZoom.Image = workimg6
@@ -467,6 +472,8 @@ Partial Public Class Form1
             g.DrawLine(line2, tempdivide1.Width + 3 + tempdivide2.Width + 3 + tempdivide3.Width + 1, 0, tempdivide1.Width + 3 + tempdivide2.Width + 3 + tempdivide3.Width + 1, PanelDivideZoomMask.Height - 17)
         End If
         g.Dispose()
+        line.Dispose()
+        line2.Dispose()
 
         PictureBoxDivideZoom.Size = New Size(workimg6.Width, workimg6.Height)
         PictureBoxDivideZoom.Image = workimg6

@@ -187,6 +187,8 @@ Partial Public Class Form1
             G.DrawLine(borderpen, tempdivide1.Width + 3 + tempdivide2.Width + 3 + tempdivide3.Width + 3 + tempdivide4.Width + 1, 0, tempdivide1.Width + 3 + tempdivide2.Width + 3 + tempdivide3.Width + 3 + tempdivide4.Width + 1, PanelDivideZoomMask.Height - 17)
         End If
         G.Dispose()
+        borderpen2.Dispose()
+        borderpen.Dispose()
 
         PictureBoxDivideZoom.Size = New System.Drawing.Size(workimg6.Width, workimg6.Height)
         PictureBoxDivideZoom.Image = workimg6
