@@ -1,11 +1,11 @@
 Imports System.IO
 
 Public Class DivideTests
-    ''' <summary>Opens an 800x600 picture and goes straight on to step 6.</summary>
-    Private Function AtStep6(folder As String) As Form1
+    ''' <summary>Opens a picture, 800x600 unless told, and goes straight on to step 6.</summary>
+    Private Function AtStep6(folder As String, Optional width As Integer = 800, Optional height As Integer = 600) As Form1
         Dim form = Start()
         form.RBJumpTo6.Checked = True
-        OpenAndNext(form, MakePicture(folder, "scan01", 800, 600))
+        OpenAndNext(form, MakePicture(folder, "scan01", width, height))
         Return form
     End Function
 
@@ -55,9 +55,7 @@ Public Class DivideTests
     <Fact>
     Public Sub WheelOverASplitNarrowerThanItsPanelKeepsTheScrollAtTheStart()
         Run(Sub()
-                Dim form = Start()
-                form.RBJumpTo6.Checked = True
-                OpenAndNext(form, MakePicture(NewFolder(), "scan01", 300, 900))
+                Dim form = AtStep6(NewFolder(), 300, 900)
                 Raise(form.PictureBoxDivide, "OnMouseWheel", New HandledMouseEventArgs(MouseButtons.None, 0, 10, 10, -120))
                 Raise(form.PictureBoxDivideZoom, "OnMouseWheel", New HandledMouseEventArgs(MouseButtons.None, 0, 10, 10, -120))
                 Assert.Equal(0, form.PanelDivideZoomMask.HorizontalScroll.Value)

@@ -85,7 +85,7 @@ Friend Module Ui
     Public Sub Drop(target As Control, file As String)
         Dim data As New DataObject(DataFormats.FileDrop, New String() {file})
         Dim args As New DragEventArgs(data, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-        GetType(Control).GetMethod("OnDragDrop", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {args})
+        Raise(target, "OnDragDrop", args)
     End Sub
 
     ''' <summary>Drops a picture on the window and presses 次へ.</summary>
