@@ -216,7 +216,7 @@ Partial Public Class Form1
                 CheckBoxScrollA_checked = objReader.ReadLine()
                 CheckBoxScrollB_checked = objReader.ReadLine()
                 CheckBoxScrollC_checked = objReader.ReadLine()
-                RBBoderColorRed_checked = objReader.ReadLine()
+                RBBorderColorRed_checked = objReader.ReadLine()
                 RBBorderColorBlue_checked = objReader.ReadLine()
                 RBBorderColor_checked = objReader.ReadLine()
                 TextBoxBorderColor_backColor = objReader.ReadLine()
@@ -385,7 +385,7 @@ Partial Public Class Form1
         sw.WriteLine(CheckBoxScrollB.Checked)
         sw.WriteLine(CheckBoxScrollC.Checked)
 
-        sw.WriteLine(RBBoderColorRed.Checked)
+        sw.WriteLine(RBBorderColorRed.Checked)
         sw.WriteLine(RBBorderColorBlue.Checked)
         sw.WriteLine(RBBorderColor.Checked)
         sw.WriteLine(TextBoxBorderColor.BackColor.ToArgb)
@@ -550,10 +550,10 @@ Partial Public Class Form1
             CheckBoxScrollB.Checked = CheckBoxScrollB_checked
             CheckBoxScrollC.Checked = CheckBoxScrollC_checked
             TextBoxBorderColor.BackColor = Color.FromArgb(TextBoxBorderColor_backColor)
-            RBBoderColorRed.Checked = RBBoderColorRed_checked
+            RBBorderColorRed.Checked = RBBorderColorRed_checked
             RBBorderColorBlue.Checked = RBBorderColorBlue_checked
             RBBorderColor.Checked = RBBorderColor_checked
-            If RBBoderColorRed.Checked Then
+            If RBBorderColorRed.Checked Then
                 bordercolor = Color.Red
             ElseIf RBBorderColorBlue.Checked Then
                 bordercolor = Color.Blue
@@ -583,7 +583,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' ClearSettings runs before saveini, so a cleared state is what gets written to the file.
     ''' </summary>
-    Private Sub Form1_Close(sender As Object, e As EventArgs) Handles Me.FormClosing
+    Private Sub Form1_FormClosing(sender As Object, e As EventArgs) Handles Me.FormClosing
         '保存
 
         If CBDataClear.Checked Then
@@ -627,7 +627,7 @@ Partial Public Class Form1
     ''' Drag events go to the control under the cursor, not to the form. Each tab page therefore
     ''' accepts file drops itself.
     ''' </summary>
-    Private Sub TabControl1_DragEnter(sender As Object, e As DragEventArgs) Handles TabPage3.DragEnter, TabPage4.DragEnter, TabPage2.DragEnter, TabPage5.DragEnter, TabPage1.DragEnter, TabPage6.DragEnter
+    Private Sub TabPage_DragEnter(sender As Object, e As DragEventArgs) Handles TabPage3.DragEnter, TabPage4.DragEnter, TabPage2.DragEnter, TabPage5.DragEnter, TabPage1.DragEnter, TabPage6.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.Copy
         End If
@@ -636,7 +636,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Only the first dropped file is opened. Any other files in the drop are ignored.
     ''' </summary>
-    Private Sub TabControl1_DragDrop(sender As Object, e As DragEventArgs) Handles TabPage3.DragDrop, TabPage4.DragDrop, TabPage2.DragDrop, TabPage5.DragDrop, TabPage1.DragDrop, TabPage6.DragDrop
+    Private Sub TabPage_DragDrop(sender As Object, e As DragEventArgs) Handles TabPage3.DragDrop, TabPage4.DragDrop, TabPage2.DragDrop, TabPage5.DragDrop, TabPage1.DragDrop, TabPage6.DragDrop
         filefullpath = e.Data.GetData(DataFormats.FileDrop)(0)
         TextBoxFilePath.Text = filefullpath
         Me.Activate()

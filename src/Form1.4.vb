@@ -308,7 +308,7 @@ Partial Public Class Form1
         PBParaWhole.Refresh()
     End Sub
 
-    Private Sub PBzoom_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PBParaZoom.Paint
+    Private Sub PBParaZoom_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PBParaZoom.Paint
         If CBShowLines.Checked = True Then
             Dim p As New Pen(Color.FromArgb(128, parallelocolor))
 
@@ -457,7 +457,7 @@ Partial Public Class Form1
         PBParaWhole.Focus()
     End Sub
 
-    Private Sub PBParaWholeZoom_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBParaZoom.MouseEnter
+    Private Sub PBParaZoom_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PBParaZoom.MouseEnter
         PBParaWhole.Focus()
     End Sub
 
@@ -513,7 +513,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub PBPBParaWhole_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBParaWhole.MouseUp
+    Private Sub PBParaWhole_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBParaWhole.MouseUp
         If e.Button = Windows.Forms.MouseButtons.XButton1 Then
             next3()
         ElseIf e.Button = Windows.Forms.MouseButtons.XButton2 Then
@@ -521,7 +521,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub PBPBParaZoom_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBParaZoom.MouseUp
+    Private Sub PBParaZoom_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBParaZoom.MouseUp
         If e.Button = Windows.Forms.MouseButtons.XButton1 Then
             next3()
         ElseIf e.Button = Windows.Forms.MouseButtons.XButton2 Then
@@ -584,7 +584,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub PBtrim_r_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBTrimRough.MouseDown
+    Private Sub PBTrimRough_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBTrimRough.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
             sPos = e
@@ -685,7 +685,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub PBtrim_r_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBTrimRough.MouseUp
+    Private Sub PBTrimRough_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PBTrimRough.MouseUp
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             disprect()

@@ -2,7 +2,7 @@ Partial Class Form1
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents RBBorderColorBlue As System.Windows.Forms.RadioButton
-    Friend WithEvents RBBoderColorRed As System.Windows.Forms.RadioButton
+    Friend WithEvents RBBorderColorRed As System.Windows.Forms.RadioButton
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
     Friend WithEvents ComboBoxNumbering As System.Windows.Forms.ComboBox
     Friend WithEvents Label26 As System.Windows.Forms.Label

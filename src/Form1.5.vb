@@ -264,14 +264,14 @@ Partial Public Class Form1
     ''' Focus goes to the middle panel so wheel events reach the handler below while the pointer is
     ''' over any of the nine panels.
     ''' </summary>
-    Private Sub PictureBoxUL_MouseEnter(sender As Object, e As EventArgs) Handles _
+    Private Sub nine_MouseEnter(sender As Object, e As EventArgs) Handles _
         PictureBoxUL.MouseEnter, PictureBoxUM.MouseEnter, PictureBoxUR.MouseEnter,
         PictureBoxML.MouseEnter, PictureBoxMM.MouseEnter, PictureBoxMR.MouseEnter,
         PictureBoxBL.MouseEnter, PictureBoxBM.MouseEnter, PictureBoxBR.MouseEnter
         PictureBoxMM.Focus()
     End Sub
 
-    Private Sub PictureBoxMM_MouseWheel(sender As Object, e As MouseEventArgs) Handles _
+    Private Sub nine_MouseWheel(sender As Object, e As MouseEventArgs) Handles _
         PictureBoxUL.MouseWheel, PictureBoxUM.MouseWheel, PictureBoxUR.MouseWheel,
         PictureBoxML.MouseWheel, PictureBoxMM.MouseWheel, PictureBoxMR.MouseWheel,
         PictureBoxBL.MouseWheel, PictureBoxBM.MouseWheel, PictureBoxBR.MouseWheel
@@ -453,13 +453,13 @@ Partial Public Class Form1
             Dim p As New Pen(gridcolorfine)
             ' All nine panels take UL's size, so the grid assumes they are equal. Lines fall every
             ' 20 pixels, from 20 up to the panel size.
-            Dim wheight = PictureBoxUL.Width
-            Dim hheigut = PictureBoxUL.Height
-            For i = 20 To wheight Step 20
+            Dim panelWidth = PictureBoxUL.Width
+            Dim panelHeight = PictureBoxUL.Height
+            For i = 20 To panelWidth Step 20
                 '直線をひく
                 e.Graphics.DrawLine(p, i, 0, i, PictureBoxUL.Height)
             Next i
-            For ii = 20 To hheigut Step 20
+            For ii = 20 To panelHeight Step 20
                 '直線をひく
                 e.Graphics.DrawLine(p, 0, ii, PictureBoxUL.Width, ii)
             Next ii
@@ -521,7 +521,7 @@ Partial Public Class Form1
         disprectfine()
     End Sub
 
-    Private Sub ButtonSelectAllFine_Click_1(sender As Object, e As EventArgs) Handles ButtonSelectAllFine.Click
+    Private Sub ButtonSelectAllFine_Click(sender As Object, e As EventArgs) Handles ButtonSelectAllFine.Click
         selectall5()
     End Sub
 

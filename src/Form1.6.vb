@@ -88,7 +88,7 @@ Partial Public Class Form1
     ''' A change to one must be made to the other. The UR, MR and bottom previews read workimg3, so
     ''' it must be set before they paint.
     ''' </summary>
-    Private Sub PictureBoxUF_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBoxUL.Paint
+    Private Sub PictureBoxUL_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles PictureBoxUL.Paint
         '選択枠を色付き長方形で描画
 
         Dim selectpen As New Pen(rectcolor4, 1) '選択枠を色付き長方形で描画

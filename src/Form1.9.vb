@@ -474,8 +474,8 @@ Partial Public Class Form1
     ''' Alpha 128 makes the preset half transparent. The handler also runs for the button being
     ''' unchecked, which only repaints and redraws.
     ''' </summary>
-    Private Sub RBBorderColorRed_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBBoderColorRed.CheckedChanged
-        If RBBoderColorRed.Checked Then
+    Private Sub RBBorderColorRed_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBBorderColorRed.CheckedChanged
+        If RBBorderColorRed.Checked Then
             bordercolor = System.Drawing.Color.FromArgb(128, Color.Red)
         End If
         PictureBoxDivide.Refresh()

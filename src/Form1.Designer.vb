@@ -201,7 +201,7 @@ Partial Class Form1
         Me.ButtonBorderColorSelect = New System.Windows.Forms.Button
         Me.RBBorderColor = New System.Windows.Forms.RadioButton
         Me.RBBorderColorBlue = New System.Windows.Forms.RadioButton
-        Me.RBBoderColorRed = New System.Windows.Forms.RadioButton
+        Me.RBBorderColorRed = New System.Windows.Forms.RadioButton
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
         Me.ComboBoxNumbering = New System.Windows.Forms.ComboBox
         Me.Label26 = New System.Windows.Forms.Label
@@ -2411,7 +2411,7 @@ Partial Class Form1
         Me.GroupBox17.Controls.Add(Me.ButtonBorderColorSelect)
         Me.GroupBox17.Controls.Add(Me.RBBorderColor)
         Me.GroupBox17.Controls.Add(Me.RBBorderColorBlue)
-        Me.GroupBox17.Controls.Add(Me.RBBoderColorRed)
+        Me.GroupBox17.Controls.Add(Me.RBBorderColorRed)
         Me.GroupBox17.Location = New System.Drawing.Point(696, 303)
         Me.GroupBox17.Name = "GroupBox17"
         Me.GroupBox17.Size = New System.Drawing.Size(160, 60)
@@ -2456,17 +2456,17 @@ Partial Class Form1
         Me.RBBorderColorBlue.Text = "青"
         Me.RBBorderColorBlue.UseVisualStyleBackColor = True
         '
-        'RBBoderColorRed
+        'RBBorderColorRed
         '
-        Me.RBBoderColorRed.AutoSize = True
-        Me.RBBoderColorRed.Checked = True
-        Me.RBBoderColorRed.Location = New System.Drawing.Point(12, 14)
-        Me.RBBoderColorRed.Name = "RBBoderColorRed"
-        Me.RBBoderColorRed.Size = New System.Drawing.Size(35, 16)
-        Me.RBBoderColorRed.TabIndex = 8
-        Me.RBBoderColorRed.TabStop = True
-        Me.RBBoderColorRed.Text = "赤"
-        Me.RBBoderColorRed.UseVisualStyleBackColor = True
+        Me.RBBorderColorRed.AutoSize = True
+        Me.RBBorderColorRed.Checked = True
+        Me.RBBorderColorRed.Location = New System.Drawing.Point(12, 14)
+        Me.RBBorderColorRed.Name = "RBBorderColorRed"
+        Me.RBBorderColorRed.Size = New System.Drawing.Size(35, 16)
+        Me.RBBorderColorRed.TabIndex = 8
+        Me.RBBorderColorRed.TabStop = True
+        Me.RBBorderColorRed.Text = "赤"
+        Me.RBBorderColorRed.UseVisualStyleBackColor = True
         '
         'GroupBox2
         '

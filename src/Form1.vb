@@ -92,7 +92,7 @@ Partial Public Class Form1
     Private CheckBoxScrollA_checked As String
     Private CheckBoxScrollB_checked As String
     Private CheckBoxScrollC_checked As String
-    Private RBBoderColorRed_checked As String
+    Private RBBorderColorRed_checked As String
     Private RBBorderColorBlue_checked As String
     Private RBBorderColor_checked As String
     Private TextBoxBorderColor_backColor As String

@@ -6,7 +6,7 @@ Imports System.Reflection
 ''' </summary>
 Public Class FormAbout
 
-    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '---アセンブリのバージョン情報を取得する
         Dim thisAsm As Assembly = Assembly.GetExecutingAssembly
         ' This reads the Win32 file version of the file on disk, which can differ from the
