@@ -6,9 +6,9 @@ Partial Public Class Form1
         Dim PenZoom As New Pen(zoomcolor, 2)
         PenZoom.DashStyle = Drawing2D.DashStyle.Dash
         PenZoom.DashPattern = New Single() {2, 1, 2, 1}
-        Dim PenBordeWite As New Pen(Brushes.Black, 2)
-        PenBordeWite.DashStyle = Drawing2D.DashStyle.Dash
-        PenBordeWite.DashPattern = New Single() {6, 3, 6, 3}
+        Dim PenBorderBlack As New Pen(Brushes.Black, 2)
+        PenBorderBlack.DashStyle = Drawing2D.DashStyle.Dash
+        PenBorderBlack.DashPattern = New Single() {6, 3, 6, 3}
         Dim PenBordercolor As New Pen(bordercolor, 2)
         PenBordercolor.DashStyle = Drawing2D.DashStyle.Dash
         PenBordercolor.DashPattern = New Single() {6, 3, 6, 3}
@@ -25,14 +25,14 @@ Partial Public Class Form1
             Dim zoomPosition As Int32 = Int(PanelDivideZoomMask.HorizontalScroll.Value / ratio5)
             ' This is the horizontal gap on each side of the centred image. It is added to every x
             ' drawn in this branch so frames and lines line up with the image.
-            Dim marign5x As Int32 = Int((SplitContainer1.Panel1.Width - offset3Dborder - workimg5.Width / ratio5) / 2)
+            Dim margin5x As Int32 = Int((SplitContainer1.Panel1.Width - offset3Dborder - workimg5.Width / ratio5) / 2)
 
             ' When the zoom panel is at least as wide as the image, the whole image is visible, so
             ' the frame spans the full image width instead of the scrolled window.
             If PanelDivideZoomMask.Width >= workimg5.Width Then
-                e.Graphics.DrawRectangle(PenZoom, zoomPosition + marign5x + 1, 1, Int(workimg5.Width / ratio5), SplitContainer1.Panel1.Height - offset3Dborder - 1)
+                e.Graphics.DrawRectangle(PenZoom, zoomPosition + margin5x + 1, 1, Int(workimg5.Width / ratio5), SplitContainer1.Panel1.Height - offset3Dborder - 1)
             Else
-                e.Graphics.DrawRectangle(PenZoom, zoomPosition + marign5x + 1, 1, zoomWidth, SplitContainer1.Panel1.Height - offset3Dborder - 1)
+                e.Graphics.DrawRectangle(PenZoom, zoomPosition + margin5x + 1, 1, zoomWidth, SplitContainer1.Panel1.Height - offset3Dborder - 1)
             End If
 
             ' SelectedIndex k means k+1 pieces and therefore k borders. Index 0 draws none, and
@@ -42,33 +42,33 @@ Partial Public Class Form1
                 ' The checked border is drawn in the user's border colour, and the rest are drawn
                 ' in black.
                 If RBBorder1.Checked = True Then
-                    e.Graphics.DrawLine(PenBordercolor, B1 + marign5x + 1, 1, B1 + marign5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
+                    e.Graphics.DrawLine(PenBordercolor, B1 + margin5x + 1, 1, B1 + margin5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
                 Else
-                    e.Graphics.DrawLine(PenBordeWite, B1 + marign5x + 1, 1, B1 + marign5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
+                    e.Graphics.DrawLine(PenBorderBlack, B1 + margin5x + 1, 1, B1 + margin5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
                 End If
             End If
             If ComboBoxDivNoX.SelectedIndex >= 2 Then
                 Dim B2 As Int32 = Int(Convert.ToSingle(NUDBorder2.Value) / ratio5)
                 If RBBorder2.Checked = True Then
-                    e.Graphics.DrawLine(PenBordercolor, B2 + marign5x + 1, 1, B2 + marign5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
+                    e.Graphics.DrawLine(PenBordercolor, B2 + margin5x + 1, 1, B2 + margin5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
                 Else
-                    e.Graphics.DrawLine(PenBordeWite, B2 + marign5x + 1, 1, B2 + marign5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
+                    e.Graphics.DrawLine(PenBorderBlack, B2 + margin5x + 1, 1, B2 + margin5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
                 End If
             End If
             If ComboBoxDivNoX.SelectedIndex >= 3 Then
                 Dim B3 As Int32 = Int(Convert.ToSingle(NUDBorder3.Value) / ratio5)
                 If RBBorder3.Checked = True Then
-                    e.Graphics.DrawLine(PenBordercolor, B3 + marign5x + 1, 1, B3 + marign5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
+                    e.Graphics.DrawLine(PenBordercolor, B3 + margin5x + 1, 1, B3 + margin5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
                 Else
-                    e.Graphics.DrawLine(PenBordeWite, B3 + marign5x + 1, 1, B3 + marign5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
+                    e.Graphics.DrawLine(PenBorderBlack, B3 + margin5x + 1, 1, B3 + margin5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
                 End If
             End If
             If ComboBoxDivNoX.SelectedIndex >= 4 Then
                 Dim B4 As Int32 = Int(Convert.ToSingle(NUDBorder4.Value) / ratio5)
                 If RBBorder4.Checked = True Then
-                    e.Graphics.DrawLine(PenBordercolor, B4 + marign5x + 1, 1, B4 + marign5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
+                    e.Graphics.DrawLine(PenBordercolor, B4 + margin5x + 1, 1, B4 + margin5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
                 Else
-                    e.Graphics.DrawLine(PenBordeWite, B4 + marign5x + 1, 1, B4 + marign5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
+                    e.Graphics.DrawLine(PenBorderBlack, B4 + margin5x + 1, 1, B4 + margin5x + 1, SplitContainer1.Panel1.Height - offset3Dborder - 1)
                 End If
             End If
 
@@ -79,51 +79,51 @@ Partial Public Class Form1
             Dim zoomPosition As Int32 = Int(PanelDivideZoomMask.HorizontalScroll.Value / ratio1)
             ' This is the vertical gap above the centred image. Borders need no horizontal offset
             ' here because the image starts at the left edge.
-            Dim marign5y As Int32 = Int((SplitContainer1.Panel1.Height - offset3Dborder - workimg5.Height / ratio1) / 2)
+            Dim margin5y As Int32 = Int((SplitContainer1.Panel1.Height - offset3Dborder - workimg5.Height / ratio1) / 2)
 
             If PanelDivideZoomMask.Width >= workimg5.Width Then
-                e.Graphics.DrawRectangle(PenZoom, 1, marign5y + 1, SplitContainer1.Panel1.Width - offset3Dborder - 1, workimg5.Height / ratio1 - 1)
+                e.Graphics.DrawRectangle(PenZoom, 1, margin5y + 1, SplitContainer1.Panel1.Width - offset3Dborder - 1, workimg5.Height / ratio1 - 1)
             Else
-                e.Graphics.DrawRectangle(PenZoom, zoomPosition + 1 - 1, marign5y + 1, zoomWidth, workimg5.Height / ratio1 - 1)
+                e.Graphics.DrawRectangle(PenZoom, zoomPosition + 1 - 1, margin5y + 1, zoomWidth, workimg5.Height / ratio1 - 1)
             End If
 
             If ComboBoxDivNoX.SelectedIndex >= 1 Then
                 Dim B1 As Int32 = Int(Convert.ToSingle(NUDBorder1.Value) / ratio1)
                 If RBBorder1.Checked = True Then
-                    e.Graphics.DrawLine(PenBordercolor, B1, marign5y + 1, B1, marign5y + workimg5.Height / ratio1)
+                    e.Graphics.DrawLine(PenBordercolor, B1, margin5y + 1, B1, margin5y + workimg5.Height / ratio1)
                 Else
-                    e.Graphics.DrawLine(PenBordeWite, B1, marign5y + 1, B1, marign5y + workimg5.Height / ratio1)
+                    e.Graphics.DrawLine(PenBorderBlack, B1, margin5y + 1, B1, margin5y + workimg5.Height / ratio1)
                 End If
             End If
             If ComboBoxDivNoX.SelectedIndex >= 2 Then
                 Dim B2 As Int32 = Int(Convert.ToSingle(NUDBorder2.Value) / ratio1)
                 If RBBorder2.Checked = True Then
-                    e.Graphics.DrawLine(PenBordercolor, B2, marign5y + 1, B2, marign5y + workimg5.Height / ratio1)
+                    e.Graphics.DrawLine(PenBordercolor, B2, margin5y + 1, B2, margin5y + workimg5.Height / ratio1)
                 Else
-                    e.Graphics.DrawLine(PenBordeWite, B2, marign5y + 1, B2, marign5y + workimg5.Height / ratio1)
+                    e.Graphics.DrawLine(PenBorderBlack, B2, margin5y + 1, B2, margin5y + workimg5.Height / ratio1)
                 End If
             End If
             If ComboBoxDivNoX.SelectedIndex >= 3 Then
                 Dim B3 As Int32 = Int(Convert.ToSingle(NUDBorder3.Value) / ratio1)
                 If RBBorder3.Checked = True Then
-                    e.Graphics.DrawLine(PenBordercolor, B3, marign5y + 1, B3, marign5y + workimg5.Height / ratio1)
+                    e.Graphics.DrawLine(PenBordercolor, B3, margin5y + 1, B3, margin5y + workimg5.Height / ratio1)
                 Else
-                    e.Graphics.DrawLine(PenBordeWite, B3, marign5y + 1, B3, marign5y + workimg5.Height / ratio1)
+                    e.Graphics.DrawLine(PenBorderBlack, B3, margin5y + 1, B3, margin5y + workimg5.Height / ratio1)
                 End If
             End If
             If ComboBoxDivNoX.SelectedIndex >= 4 Then
                 Dim B4 As Int32 = Int(Convert.ToSingle(NUDBorder4.Value) / ratio1)
                 If RBBorder4.Checked = True Then
-                    e.Graphics.DrawLine(PenBordercolor, B4, marign5y + 1, B4, marign5y + workimg5.Height / ratio1)
+                    e.Graphics.DrawLine(PenBordercolor, B4, margin5y + 1, B4, margin5y + workimg5.Height / ratio1)
                 Else
-                    e.Graphics.DrawLine(PenBordeWite, B4, marign5y + 1, B4, marign5y + workimg5.Height / ratio1)
+                    e.Graphics.DrawLine(PenBorderBlack, B4, margin5y + 1, B4, margin5y + workimg5.Height / ratio1)
                 End If
             End If
 
         End If
 
         PenZoom.Dispose()
-        PenBordeWite.Dispose()
+        PenBorderBlack.Dispose()
         PenBordercolor.Dispose()
     End Sub
 
@@ -153,11 +153,11 @@ Partial Public Class Form1
 
                 If workimg5.Height / workimg5.Width > PictureBoxDivide.Height / PictureBoxDivide.Width Then
                     Dim ratio As Single = workimg5.Height / (SplitContainer1.Panel1.Height - offset3Dborder)
-                    Dim marign5x As Int32 = Int((SplitContainer1.Panel1.Width - offset3Dborder - workimg5.Width / ratio) / 2)
+                    Dim margin5x As Int32 = Int((SplitContainer1.Panel1.Width - offset3Dborder - workimg5.Width / ratio) / 2)
                     ' Converts the preview x to an image x, then subtracts half the zoom width so
                     ' the clicked point lands mid-view. For example, with ratio 4, margin 0, a
                     ' click at 150 and a 400-wide panel, this gives 600 - 200 = 400.
-                    Dim z As Int32 = Int((MousePosDivideCalc - marign5x) * ratio) - Int(PanelDivideZoomMask.Width / 2)
+                    Dim z As Int32 = Int((MousePosDivideCalc - margin5x) * ratio) - Int(PanelDivideZoomMask.Width / 2)
                     ' Stops the scroll value from going below the start or past the end of the
                     ' image, near either edge.
                     If z <= 1 Then z = 1

@@ -127,111 +127,111 @@ Partial Public Class Form1
             End If
 
         ElseIf RBFolderSame.Checked And RBSaveName.Checked Then
-            ' The name is prefix TextBoxFileName2 + filename + suffix TextBoxFileName, then the
+            ' The name is TextBoxPrefix + filename + TextBoxSuffix, then the
             ' piece suffix. For example, prefix "s_", filename "cat", suffix "_v2", numbering
             ' index 1, num 3 and JPEG give filepath\s_cat_v2_c.jpg.
             If ComboBoxDivNoX.SelectedIndex = 0 Then
-                tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text
+                tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text
             ElseIf ComboBoxNumbering.SelectedIndex = 0 Then
                 If num = 1 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_1"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_1"
                 ElseIf num = 2 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_2"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_2"
                 ElseIf num = 3 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_3"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_3"
                 ElseIf num = 4 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_4"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_4"
                 ElseIf num = 5 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_5"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_5"
                 End If
             ElseIf ComboBoxNumbering.SelectedIndex = 1 Then
                 If num = 1 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_a"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_a"
                 ElseIf num = 2 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_b"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_b"
                 ElseIf num = 3 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_c"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_c"
                 ElseIf num = 4 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_d"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_d"
                 ElseIf num = 5 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_e"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_e"
                 End If
             ElseIf ComboBoxNumbering.SelectedIndex = 2 Then
                 If num = 1 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_A"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_A"
                 ElseIf num = 2 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_B"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_B"
                 ElseIf num = 3 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_C"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_C"
                 ElseIf num = 4 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_D"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_D"
                 ElseIf num = 5 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_E"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_E"
                 End If
             ElseIf ComboBoxNumbering.SelectedIndex = 3 Then
                 If num = 1 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_X1"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_X1"
                 ElseIf num = 2 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_X2"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_X2"
                 ElseIf num = 3 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_X3"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_X3"
                 ElseIf num = 4 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_X4"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_X4"
                 ElseIf num = 5 Then
-                    tempfilename = filepath + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_X5"
+                    tempfilename = filepath + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_X5"
                 End If
             End If
 
         ElseIf RBFolderName.Checked And RBSaveName.Checked Then
             If ComboBoxDivNoX.SelectedIndex = 0 Then
-                tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text
+                tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text
             ElseIf ComboBoxNumbering.SelectedIndex = 0 Then
                 If num = 1 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_1"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_1"
                 ElseIf num = 2 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_2"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_2"
                 ElseIf num = 3 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_3"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_3"
                 ElseIf num = 4 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_4"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_4"
                 ElseIf num = 5 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_5"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_5"
                 End If
             ElseIf ComboBoxNumbering.SelectedIndex = 1 Then
                 If num = 1 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_a"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_a"
                 ElseIf num = 2 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_b"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_b"
                 ElseIf num = 3 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_c"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_c"
                 ElseIf num = 4 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_d"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_d"
                 ElseIf num = 5 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_e"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_e"
                 End If
             ElseIf ComboBoxNumbering.SelectedIndex = 2 Then
                 If num = 1 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_A"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_A"
                 ElseIf num = 2 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_B"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_B"
                 ElseIf num = 3 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_C"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_C"
                 ElseIf num = 4 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_D"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_D"
                 ElseIf num = 5 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_E"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_E"
                 End If
             ElseIf ComboBoxNumbering.SelectedIndex = 3 Then
                 If num = 1 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_X1"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_X1"
                 ElseIf num = 2 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_X2"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_X2"
                 ElseIf num = 3 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_X3"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_X3"
                 ElseIf num = 4 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_X4"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_X4"
                 ElseIf num = 5 Then
-                    tempfilename = TextBoxFolder.Text + "\" + TextBoxFileName2.Text + filename + TextBoxFileName.Text + "_X5"
+                    tempfilename = TextBoxFolder.Text + "\" + TextBoxPrefix.Text + filename + TextBoxSuffix.Text + "_X5"
                 End If
             End If
         End If

@@ -32,7 +32,7 @@ Partial Class Form1
     Friend WithEvents Label29 As System.Windows.Forms.Label
     Friend WithEvents TextBoxFolder As System.Windows.Forms.TextBox
     Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents TextBoxFileName As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxSuffix As System.Windows.Forms.TextBox
     Friend WithEvents NUDQuality As System.Windows.Forms.NumericUpDown
     Friend WithEvents GroupBox22 As System.Windows.Forms.GroupBox
     Friend WithEvents CBDataClear As System.Windows.Forms.CheckBox
@@ -54,7 +54,7 @@ Partial Class Form1
     Friend WithEvents Button3 As System.Windows.Forms.Button
     Friend WithEvents GroupBox24 As System.Windows.Forms.GroupBox
     Friend WithEvents CheckBoxClearSetting As System.Windows.Forms.CheckBox
-    Friend WithEvents TextBoxFileName2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxPrefix As System.Windows.Forms.TextBox
     Friend WithEvents GroupBox23 As System.Windows.Forms.GroupBox
     Friend WithEvents TextBoxRectcolor3 As System.Windows.Forms.TextBox
     Friend WithEvents ButtonRectcolor3select As System.Windows.Forms.Button

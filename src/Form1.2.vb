@@ -129,8 +129,8 @@ Partial Public Class Form1
                 NUDQuality.Value = objReader.ReadLine()
                 RBFolderSame.Checked = objReader.ReadLine()
                 RBFolderName.Checked = objReader.ReadLine()
-                TextBoxFileName2.Text = objReader.ReadLine()
-                TextBoxFileName.Text = objReader.ReadLine()
+                TextBoxPrefix.Text = objReader.ReadLine()
+                TextBoxSuffix.Text = objReader.ReadLine()
 
                 CBDataClear.Checked = objReader.ReadLine()
                 CBToolTipEnabled.Checked = objReader.ReadLine()
@@ -292,9 +292,9 @@ Partial Public Class Form1
 
         sw.WriteLine(RBFolderName.Checked)
 
-        sw.WriteLine(TextBoxFileName2.Text)
+        sw.WriteLine(TextBoxPrefix.Text)
 
-        sw.WriteLine(TextBoxFileName.Text)
+        sw.WriteLine(TextBoxSuffix.Text)
 
         sw.WriteLine(CBDataClear.Checked)
 

@@ -208,10 +208,10 @@ Partial Public Class Form1
             savefilename = Me.TextBoxFolder.Text + "\" + Me.filename
         ElseIf Me.RBFolderSame.Checked And Me.RBSaveName.Checked Then
             ' 開いているフォルダにテキスト指定したファイル名で保存
-            savefilename = Me.filepath + "\" + Me.TextBoxFileName2.Text + Me.filename + Me.TextBoxFileName.Text
+            savefilename = Me.filepath + "\" + Me.TextBoxPrefix.Text + Me.filename + Me.TextBoxSuffix.Text
         ElseIf Me.RBFolderName.Checked And Me.RBSaveName.Checked Then
             ' 指定したフォルダにテキスト指定したファイル名で保存
-            savefilename = Me.TextBoxFolder.Text + "\" + Me.TextBoxFileName2.Text + Me.filename + Me.TextBoxFileName.Text
+            savefilename = Me.TextBoxFolder.Text + "\" + Me.TextBoxPrefix.Text + Me.filename + Me.TextBoxSuffix.Text
         End If
         savefilename = savefilename.Replace("\", System.IO.Path.DirectorySeparatorChar)
 
@@ -467,8 +467,8 @@ Partial Public Class Form1
 #End Region
 
 #Region "タブ4"
-    Private Sub TextBoxFileName_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxFileName.TextChanged
-        Dim s As String = TextBoxFileName.Text
+    Private Sub TextBoxSuffix_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxSuffix.TextChanged
+        Dim s As String = TextBoxSuffix.Text
 
         Dim invalidChars As Char() = System.IO.Path.GetInvalidFileNameChars()
         'ファイル名に使用できない文字が含まれているか調べる
@@ -477,13 +477,13 @@ Partial Public Class Form1
             For Each c As Char In invalidChars
                 s = s.Replace(c, "")
             Next
-            TextBoxFileName.Text = s
+            TextBoxSuffix.Text = s
             ' Moves the caret to the end so typing continues after the cleaned text.
-            TextBoxFileName.SelectionStart = Len(TextBoxFileName.Text)
+            TextBoxSuffix.SelectionStart = Len(TextBoxSuffix.Text)
         End If
     End Sub
-    Private Sub TextBoxFileName2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxFileName2.TextChanged
-        Dim s As String = TextBoxFileName2.Text
+    Private Sub TextBoxPrefix_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBoxPrefix.TextChanged
+        Dim s As String = TextBoxPrefix.Text
 
         Dim invalidChars As Char() = System.IO.Path.GetInvalidFileNameChars()
         'ファイル名に使用できない文字が含まれているか調べる
@@ -492,8 +492,8 @@ Partial Public Class Form1
             For Each c As Char In invalidChars
                 s = s.Replace(c, "")
             Next
-            TextBoxFileName2.Text = s
-            TextBoxFileName2.SelectionStart = Len(TextBoxFileName2.Text)
+            TextBoxPrefix.Text = s
+            TextBoxPrefix.SelectionStart = Len(TextBoxPrefix.Text)
         End If
     End Sub
 #End Region

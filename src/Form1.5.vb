@@ -107,10 +107,10 @@ Partial Public Class Form1
         Dim r As Rectangle
         ' The boxes are 1-based and the rectangle is 0-based, so StartX 1 with Width 300 takes
         ' columns 0 to 299.
-        r.X = CInt(System.Convert.ToInt32(NumericUpDownStartX.Value - 1))
-        r.Y = CInt(System.Convert.ToInt32(NumericUpDownStartY.Value - 1))
-        r.Width = CInt(System.Convert.ToInt32(NumericUpDownWidth.Value))
-        r.Height = CInt(System.Convert.ToInt32(NumericUpDownHeight.Value))
+        r.X = System.Convert.ToInt32(NumericUpDownStartX.Value - 1)
+        r.Y = System.Convert.ToInt32(NumericUpDownStartY.Value - 1)
+        r.Width = System.Convert.ToInt32(NumericUpDownWidth.Value)
+        r.Height = System.Convert.ToInt32(NumericUpDownHeight.Value)
         workimg3 = imagefix.Clone(r, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         ' workimg4 starts as the unrotated crop; rotatefine replaces it with the rotated copy.
         workimg4 = workimg3
@@ -182,10 +182,10 @@ Partial Public Class Form1
             selectall4()
         End If
         Dim r As Rectangle
-        r.X = CInt(System.Convert.ToInt32(NumericUpDownStartX.Value - 1))
-        r.Y = CInt(System.Convert.ToInt32(NumericUpDownStartY.Value - 1))
-        r.Width = CInt(System.Convert.ToInt32(NumericUpDownWidth.Value))
-        r.Height = CInt(System.Convert.ToInt32(NumericUpDownHeight.Value))
+        r.X = System.Convert.ToInt32(NumericUpDownStartX.Value - 1)
+        r.Y = System.Convert.ToInt32(NumericUpDownStartY.Value - 1)
+        r.Width = System.Convert.ToInt32(NumericUpDownWidth.Value)
+        r.Height = System.Convert.ToInt32(NumericUpDownHeight.Value)
         workimg3 = imagefix.Clone(r, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         filesave2345(workimg3)
     End Sub

@@ -234,36 +234,36 @@ Partial Public Class Form1
 
                 ' Expects the form "<width> x <height>", with the width at index 0 and the height
                 ' at index 2. A string of another shape makes the parsing below throw.
-                Dim SyaseiArray() As String = det1.Split(CChar(" ")) '寸法と単位を分離（配列）
+                Dim DimensionArray() As String = det1.Split(CChar(" ")) '寸法と単位を分離（配列）
 
                 'まず幅を設定
-                Dim tempwidthchange4 As Boolean = False
+                Dim widthOutOfRange As Boolean = False
                 'UDの設定範囲外の場合の処理
-                Dim wdth As Integer = Convert.ToInt32(System.Text.RegularExpressions.Regex.Replace(SyaseiArray(0), "[^0-9]", ""))
+                Dim wdth As Integer = Convert.ToInt32(System.Text.RegularExpressions.Regex.Replace(DimensionArray(0), "[^0-9]", ""))
                 ' The width is out of range when the last pixel passes the image edge, or when the
                 ' right edge falls left of what PictureBoxUR shows. Example: image width 1000,
                 ' start 1, box width 100 accepts 900 to 1000.
                 If wdth - 1 > workimg3.Width - NUDStartXFine.Value Or wdth - 1 < workimg3.Width - NUDStartXFine.Value - PictureBoxUR.Width Then
-                    tempwidthchange4 = True
+                    widthOutOfRange = True
                 End If
                 ' The value is applied even when flagged; the flag only picks the message. This
                 ' assignment runs the ValueChanged handlers. A value outside the control's Minimum
                 ' or Maximum raises ArgumentOutOfRangeException.
                 NUDWidthFine.Value = wdth
                 '次に高さを設定
-                Dim temphach4 As Boolean = False
-                Dim hght As Integer = Convert.ToInt32(System.Text.RegularExpressions.Regex.Replace(SyaseiArray(2), "[^0-9]", ""))
+                Dim heightOutOfRange As Boolean = False
+                Dim hght As Integer = Convert.ToInt32(System.Text.RegularExpressions.Regex.Replace(DimensionArray(2), "[^0-9]", ""))
                 ' The same range rule for height, with PictureBoxBL.Height as the visible span.
                 If hght - 1 > workimg3.Height - NUDStartYFine.Value Or hght - 1 < workimg3.Height - NUDStartYFine.Value - PictureBoxBL.Height Then
-                    temphach4 = True
+                    heightOutOfRange = True
                 End If
                 NUDHeightFine.Value = hght
 
-                If tempwidthchange4 = True And temphach4 = True Then
+                If widthOutOfRange = True And heightOutOfRange = True Then
                     MsgBox("画像ファイルの幅および高さは現在の設定可能範囲外です", MsgBoxStyle.OkOnly)
-                ElseIf tempwidthchange4 = True And temphach4 = False Then
+                ElseIf widthOutOfRange = True And heightOutOfRange = False Then
                     MsgBox("画像ファイルの幅が現在の設定可能範囲外です", MsgBoxStyle.OkOnly)
-                ElseIf tempwidthchange4 = False And temphach4 = True Then
+                ElseIf widthOutOfRange = False And heightOutOfRange = True Then
                     MsgBox("画像ファイルの高さが現在の設定可能範囲外です", MsgBoxStyle.OkOnly)
                 Else
                     MsgBox("画像ファイルから幅と高さをインポートしました", MsgBoxStyle.OkOnly)

@@ -40,9 +40,9 @@ Partial Class Form1
         Me.RadioButtonMarginBlack = New System.Windows.Forms.RadioButton
         Me.RadioButtonMarginWhite = New System.Windows.Forms.RadioButton
         Me.GroupBox7 = New System.Windows.Forms.GroupBox
-        Me.TextBoxFileName2 = New System.Windows.Forms.TextBox
+        Me.TextBoxPrefix = New System.Windows.Forms.TextBox
         Me.Label8 = New System.Windows.Forms.Label
-        Me.TextBoxFileName = New System.Windows.Forms.TextBox
+        Me.TextBoxSuffix = New System.Windows.Forms.TextBox
         Me.RBSaveName = New System.Windows.Forms.RadioButton
         Me.RBSaveSame = New System.Windows.Forms.RadioButton
         Me.GroupBox6 = New System.Windows.Forms.GroupBox
@@ -704,9 +704,9 @@ Partial Class Form1
         '
         'GroupBox7
         '
-        Me.GroupBox7.Controls.Add(Me.TextBoxFileName2)
+        Me.GroupBox7.Controls.Add(Me.TextBoxPrefix)
         Me.GroupBox7.Controls.Add(Me.Label8)
-        Me.GroupBox7.Controls.Add(Me.TextBoxFileName)
+        Me.GroupBox7.Controls.Add(Me.TextBoxSuffix)
         Me.GroupBox7.Controls.Add(Me.RBSaveName)
         Me.GroupBox7.Controls.Add(Me.RBSaveSame)
         Me.GroupBox7.Location = New System.Drawing.Point(9, 375)
@@ -716,12 +716,12 @@ Partial Class Form1
         Me.GroupBox7.TabStop = False
         Me.GroupBox7.Text = "保存ファイル名"
         '
-        'TextBoxFileName2
+        'TextBoxPrefix
         '
-        Me.TextBoxFileName2.Location = New System.Drawing.Point(19, 51)
-        Me.TextBoxFileName2.Name = "TextBoxFileName2"
-        Me.TextBoxFileName2.Size = New System.Drawing.Size(55, 19)
-        Me.TextBoxFileName2.TabIndex = 16
+        Me.TextBoxPrefix.Location = New System.Drawing.Point(19, 51)
+        Me.TextBoxPrefix.Name = "TextBoxPrefix"
+        Me.TextBoxPrefix.Size = New System.Drawing.Size(55, 19)
+        Me.TextBoxPrefix.TabIndex = 16
         '
         'Label8
         '
@@ -732,13 +732,13 @@ Partial Class Form1
         Me.Label8.TabIndex = 14
         Me.Label8.Text = "+ 元ファイル名+"
         '
-        'TextBoxFileName
+        'TextBoxSuffix
         '
-        Me.TextBoxFileName.Location = New System.Drawing.Point(157, 50)
-        Me.TextBoxFileName.Name = "TextBoxFileName"
-        Me.TextBoxFileName.Size = New System.Drawing.Size(55, 19)
-        Me.TextBoxFileName.TabIndex = 15
-        Me.TextBoxFileName.Text = "_kujira"
+        Me.TextBoxSuffix.Location = New System.Drawing.Point(157, 50)
+        Me.TextBoxSuffix.Name = "TextBoxSuffix"
+        Me.TextBoxSuffix.Size = New System.Drawing.Size(55, 19)
+        Me.TextBoxSuffix.TabIndex = 15
+        Me.TextBoxSuffix.Text = "_kujira"
         '
         'RBSaveName
         '

@@ -8,7 +8,7 @@ Public Class SaveTests
                 Dim file = MakePicture(folder, "scan01", 800, 600)
                 Dim form = Start()
                 form.RBPNG.Checked = True
-                form.TextBoxFileName2.Text = "s_"
+                form.TextBoxPrefix.Text = "s_"
                 OpenAndNext(form, file)
                 form.ButtonRotate090.PerformClick()
                 form.ButtonSave2.PerformClick()

@@ -9,7 +9,7 @@ Public Class SettingsTests
                 form.CheckBoxClearSetting.Checked = False
                 form.CBDataClear.Checked = False
                 form.RBJPG.Checked = True
-                form.TextBoxFileName.Text = "_x"
+                form.TextBoxSuffix.Text = "_x"
                 OpenAndNext(form, file)
                 form.NumericUpDownAngle.Value = 12.5D
                 form.Close()
@@ -17,7 +17,7 @@ Public Class SettingsTests
                 form = Start()
                 Assert.True(form.RBJPG.Checked)
                 Assert.False(form.RBBMP.Checked)
-                Assert.Equal("_x", form.TextBoxFileName.Text)
+                Assert.Equal("_x", form.TextBoxSuffix.Text)
                 Assert.Equal(0D, form.NumericUpDownAngle.Value)
                 OpenAndNext(form, file)
                 Assert.Equal(12.5D, form.NumericUpDownAngle.Value)
