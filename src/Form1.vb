@@ -1,6 +1,11 @@
+Imports System.IO.IsolatedStorage
+Imports Microsoft.Win32
+
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
+
+    'メインフォーム
 
     Private filefullpath As String
     Private filenameext As String
