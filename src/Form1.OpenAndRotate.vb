@@ -131,8 +131,7 @@ Partial Public Class Form1
         TabDispTill = 1
         TabControl1.SelectedIndex = 0   '一番最初の選択タブ
         ' A blank bitmap sized to the preview box replaces any previously shown image.
-        Dim bmp = New Bitmap(Me.PictureBoxPreview.Width, Me.PictureBoxPreview.Height)
-        Me.PictureBoxPreview.Image = bmp
+        Me.PictureBoxPreview.Image = New Bitmap(Me.PictureBoxPreview.Width, Me.PictureBoxPreview.Height)
 
         ' Jupmボタン
         Me.ButtonNext1.Enabled = False

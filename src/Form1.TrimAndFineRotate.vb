@@ -4,7 +4,7 @@ Imports System.Runtime.InteropServices
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region "tab3"
+#Region "tab4"
     Private Sub NumericUpDownHeight_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownHeight.ValueChanged
         ' StartY is 1-based, so the last selected row is StartY + Height - 1 and may not pass
         ' imagefix.Height. Example: height 1000 with StartY 101 allows at most 900.
@@ -332,7 +332,7 @@ Partial Public Class Form1
     ''' the strip between two corners squeezed to panel size, and the middle shows the whole image.
     ''' </summary>
     Private Sub drawnine(targetimage As Bitmap)
-        Dim wkheights = workimg3.Height : Dim wkwidths = workimg3.Width
+        Dim imageHeight = workimg3.Height : Dim imageWidth = workimg3.Width
         Dim Psh = PictureBoxUL.Height : Dim Psw = PictureBoxUL.Width
         Dim g1 = AutoGraphics(PictureBoxUL)
         Dim r4 = New Rectangle(0, 0, Psw, Psh)
@@ -345,7 +345,7 @@ Partial Public Class Form1
         ' This is the strip between the two upper corners. Example: an image 2000 wide with
         ' 200-pixel panels gives columns 200 to 1799, squeezed 8 to 1. The image must be wider
         ' than two panels for the width to stay positive.
-        Dim r5 = New Rectangle(Psw, 0, wkwidths - Psw * 2, Psh)
+        Dim r5 = New Rectangle(Psw, 0, imageWidth - Psw * 2, Psh)
         bmp1 = targetimage.Clone(r5, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         Dim g2 = Graphics.FromImage(bmp2)
         g2.DrawImage(bmp1, 0, 0, Psw, Psh)
@@ -353,14 +353,14 @@ Partial Public Class Form1
         PictureBoxUM.Image = bmp2
         '
         Dim g3 = AutoGraphics(PictureBoxUR)
-        Dim r6 = New Rectangle(wkwidths - Psw + 4, 0, wkwidths, Psh)
+        Dim r6 = New Rectangle(imageWidth - Psw + 4, 0, imageWidth, Psh)
         g3.DrawImage(targetimage, 0, 0, r6, GraphicsUnit.Pixel)
         PictureBoxUR.Refresh()
         g3.Dispose()
         '
         Dim bmp3 As New Bitmap(Psw, Psh, System.Drawing.Imaging.PixelFormat.Format32bppRgb)
         Dim bmp4 As New Bitmap(Psw, Psh, System.Drawing.Imaging.PixelFormat.Format32bppRgb)
-        Dim r7 = New Rectangle(0, Psh, Psw, wkheights - Psh * 2)
+        Dim r7 = New Rectangle(0, Psh, Psw, imageHeight - Psh * 2)
         bmp3 = targetimage.Clone(r7, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         Dim g4 = Graphics.FromImage(bmp4)
         g4.DrawImage(bmp3, 0, 0, Psw, Psh)
@@ -370,9 +370,9 @@ Partial Public Class Form1
         Dim bmp5 As New Bitmap(Psw, Psh, System.Drawing.Imaging.PixelFormat.Format32bppRgb)
         Dim bmp6 As New Bitmap(Psw, Psh, System.Drawing.Imaging.PixelFormat.Format32bppRgb)
         ' The start moves right by offset3Dborder - 1 and the width shrinks by the same amount, so
-        ' x + width still equals wkwidths and the strip ends at the image's right edge.
-        Dim r8 = New Rectangle(wkwidths - Psw + offset3Dborder - 1, Psh, Psw - offset3Dborder + 1,
-                               wkheights - Psh * 2)
+        ' x + width still equals imageWidth and the strip ends at the image's right edge.
+        Dim r8 = New Rectangle(imageWidth - Psw + offset3Dborder - 1, Psh, Psw - offset3Dborder + 1,
+                               imageHeight - Psh * 2)
         bmp5 = targetimage.Clone(r8, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         Dim g5 = Graphics.FromImage(bmp6)
         g5.DrawImage(bmp5, 0, 0, Psw - offset3Dborder + 1, Psh)
@@ -380,16 +380,16 @@ Partial Public Class Form1
         PictureBoxMR.Image = bmp6
         '
         Dim g6 = AutoGraphics(PictureBoxBL)
-        Dim r9 = New Rectangle(0, wkheights - Psh + 4, Psw, wkheights)
+        Dim r9 = New Rectangle(0, imageHeight - Psh + 4, Psw, imageHeight)
         g6.DrawImage(targetimage, 0, 0, r9, GraphicsUnit.Pixel)
         PictureBoxBL.Refresh()
         g6.Dispose()
         '
         Dim bmp7 As New Bitmap(Psw, Psh, System.Drawing.Imaging.PixelFormat.Format32bppRgb)
         Dim bmp8 As New Bitmap(Psw, Psh, System.Drawing.Imaging.PixelFormat.Format32bppRgb)
-        ' As for the right strip, y + height still equals wkheights, so the strip ends at the
+        ' As for the right strip, y + height still equals imageHeight, so the strip ends at the
         ' bottom edge.
-        Dim r10 = New Rectangle(Psw, wkheights - Psh + offset3Dborder - 1, wkwidths - Psw * 2, Psh - offset3Dborder + 1)
+        Dim r10 = New Rectangle(Psw, imageHeight - Psh + offset3Dborder - 1, imageWidth - Psw * 2, Psh - offset3Dborder + 1)
         bmp7 = targetimage.Clone(r10, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         Dim g7 = Graphics.FromImage(bmp8)
         g7.DrawImage(bmp7, 0, 0, Psw, Psh - offset3Dborder + 1)
@@ -397,7 +397,7 @@ Partial Public Class Form1
         PictureBoxBM.Image = bmp8
         '
         Dim g8 = AutoGraphics(PictureBoxBR)
-        Dim r11 = New Rectangle(wkwidths - Psw + 4, wkheights - Psh + 4, wkwidths, wkheights)
+        Dim r11 = New Rectangle(imageWidth - Psw + 4, imageHeight - Psh + 4, imageWidth, imageHeight)
         g8.DrawImage(targetimage, 0, 0, r11, GraphicsUnit.Pixel)
         PictureBoxBR.Refresh()
         g8.Dispose()
@@ -453,13 +453,11 @@ Partial Public Class Form1
             Dim p As New Pen(gridcolorfine)
             ' All nine panels take UL's size, so the grid assumes they are equal. Lines fall every
             ' 20 pixels, from 20 up to the panel size.
-            Dim panelWidth = PictureBoxUL.Width
-            Dim panelHeight = PictureBoxUL.Height
-            For i = 20 To panelWidth Step 20
+            For i = 20 To PictureBoxUL.Width Step 20
                 '直線をひく
                 e.Graphics.DrawLine(p, i, 0, i, PictureBoxUL.Height)
             Next i
-            For ii = 20 To panelHeight Step 20
+            For ii = 20 To PictureBoxUL.Height Step 20
                 '直線をひく
                 e.Graphics.DrawLine(p, 0, ii, PictureBoxUL.Width, ii)
             Next ii

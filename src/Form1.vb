@@ -12,10 +12,6 @@ Partial Public Class Form1
     Private filepath As String
     Private fileext As String
     Private filename As String
-    ''' <summary>
-    ''' Each Bitmap holds an unmanaged GDI+ image. Assigning another Bitmap to one of these fields
-    ''' does not dispose the one it replaces; that needs an explicit Dispose call.
-    ''' </summary>
     Private orgimg As Bitmap
     Private workimg2 As Bitmap
     Private workimg2dash As Bitmap
@@ -26,22 +22,12 @@ Partial Public Class Form1
     Private imageraw As Bitmap
     Private imagezoom As Bitmap
     Private imagefix As Bitmap
-    ''' <summary>
-    ''' Integer fields such as these start at 0 until code assigns them.
-    ''' </summary>
     Private TabDispTill As Integer
     Private TabPresent As Integer
-    ''' <summary>
-    ''' Color is a structure, so these fields start as Color.Empty, not black. Color.IsEmpty tells
-    ''' an unset field apart from any colour that was actually chosen.
-    ''' </summary>
     Private margincolor As Color
     Private PenColor As Color
     Private bordercolor As Color
     Private zoomcolor As Color
-    ''' <summary>
-    ''' iniexist is False until code sets it, so a check made before then reads False.
-    ''' </summary>
     Private iniexist As Boolean
     ''' <summary>
     ''' These fields hold control states as text, one Checked, Value, SelectedIndex or BackColor per
@@ -107,10 +93,6 @@ Partial Public Class Form1
     Private TextBoxDivZoomColor_backColor As String
     Private ComboBoxNumbering_selectedIndex As String
 
-    ''' <summary>
-    ''' These keep whole MouseEventArgs objects. Their X, Y and Button are read-only, so each one
-    ''' holds the values of the event it came from until it is replaced.
-    ''' </summary>
     Private _
         sPos As System.Windows.Forms.MouseEventArgs, _
         ePos As System.Windows.Forms.MouseEventArgs
@@ -119,70 +101,33 @@ Partial Public Class Form1
         sPosDispY As Integer, ePosDispY As Integer, _
         sPosOrgX As Integer, sPosOrgY As Integer, _
         ePosOrgX As Integer, ePosOrgY As Integer
-    ''' <summary>
-    ''' startimage is typed as the base Image class, so it can hold any Image subclass, not only a
-    ''' Bitmap.
-    ''' </summary>
     Private startimage As Image
-    ''' <summary>
-    ''' zoomratioTab4 is a Single, which keeps about seven significant digits. A product of it with
-    ''' a pixel size is not an exact whole number and must be converted before it is used as a pixel
-    ''' count.
-    ''' </summary>
     Private _
         zoomratioTab4 As Single, _
         dispsizeHTab4 As Integer, dispsizeWTab4 As Integer, _
         residWTab4 As Integer, residHTab4 As Integer
-    ''' <summary>
-    ''' The same rule applies here: pPos still reports the position of the event it was taken from,
-    ''' not the current mouse position.
-    ''' </summary>
     Private pPos As System.Windows.Forms.MouseEventArgs
     Private sPosX As Integer, sPosY As Integer
     Private _
         NUDtrimXprev As Integer, NUDtrimYprev As Integer, _
         NUDtrimWprev As Integer, NUDtrimHprev As Integer
     Private startcheck As Boolean
-    ''' <summary>
-    ''' Each As clause covers only the names since the previous one, so trimmodetemp and trimmode
-    ''' are String while TempEndPosX and TempEndPosY are Integer.
-    ''' </summary>
     Private trimmodetemp As String, trimmode As String, _
         TempEndPosX As Integer, TempEndPosY As Integer
-    ''' <summary>
-    ''' MousePos is also a stored event object, fixed at the position of that event; it is Nothing
-    ''' until the first one is kept.
-    ''' </summary>
     Private MousePos As System.Windows.Forms.MouseEventArgs
     Private CalcPos_X As Integer, CalcPos_Y As Integer
-    ''' <summary>
-    ''' In Visual Basic the closing As clause covers every name listed before it, so all five
-    ''' tempdivide fields are Bitmap, and each is Nothing until assigned.
-    ''' </summary>
     Private tempdivide1, tempdivide2, tempdivide3, _
         tempdivide4, tempdivide5 As Bitmap
     Private _
         CurrentDivBorder1 As Integer, CurrentDivBorder2 As Integer, _
         CurrentDivBorder3 As Integer, CurrentDivBorder4 As Integer
 
-    ''' <summary>
-    ''' This single statement declares two types: MousePosDivide is a MouseEventArgs, while
-    ''' MousePosDivideCalc is a plain Integer.
-    ''' </summary>
     Private MousePosDivide As System.Windows.Forms.MouseEventArgs, _
         MousePosDivideCalc As Integer
     Private NUDBProcessSwitch As Boolean
 
-    ''' <summary>
-    ''' An IContainer disposes every component added to it when the container itself is disposed.
-    ''' </summary>
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' WithEvents lets a method attach to these controls with a Handles clause. Assigning another
-    ''' control to one of these fields moves those handlers off the old control and onto the new
-    ''' one.
-    ''' </summary>
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
