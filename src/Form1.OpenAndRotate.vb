@@ -133,7 +133,7 @@ Partial Public Class Form1
         ' A blank bitmap sized to the preview box replaces any previously shown image.
         Me.PictureBoxPreview.Image = New Bitmap(Me.PictureBoxPreview.Width, Me.PictureBoxPreview.Height)
 
-        ' Jupmボタン
+        ' Jumpボタン
         Me.ButtonNext1.Enabled = False
         ' ガベージコレクタを実行する
         System.GC.Collect()
@@ -317,9 +317,7 @@ Partial Public Class Form1
                     Exit For
                 End If
             Next
-            Dim myEncoder As System.Drawing.Imaging.Encoder = System.Drawing.Imaging.Encoder.Quality
-            ' for the Quality parameter category.
-            Dim myEncoderParameter As New EncoderParameter(myEncoder, quality)
+            Dim myEncoderParameter As New EncoderParameter(System.Drawing.Imaging.Encoder.Quality, quality)
             Dim myEncoderParameters As New EncoderParameters(1)
             myEncoderParameters.Param(0) = myEncoderParameter
 

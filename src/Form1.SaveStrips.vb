@@ -305,7 +305,7 @@ Partial Public Class Form1
 
             ' Encoder.Quality takes a 64-bit value, so the Decimal from NUDQuality is converted to
             ' Long. GDI+ reads it on a 0 to 100 scale.
-            Dim RBJPGQuality As Long = Convert.ToInt64(NUDQuality.Value) 'System.Int64や "Long"で64bit値を表す
+            Dim quality As Long = Convert.ToInt64(NUDQuality.Value) 'System.Int64や "Long"で64bit値を表す
 
             Dim JpgInfo As System.Drawing.Imaging.ImageCodecInfo = Nothing
             Dim Infos As System.Drawing.Imaging.ImageCodecInfo() =
@@ -323,7 +323,7 @@ Partial Public Class Form1
             ' Built once, before the existence check, so the direct, overwrite and save-as paths
             ' all use the same quality.
             Dim Ep As New System.Drawing.Imaging.EncoderParameter _
-                (System.Drawing.Imaging.Encoder.Quality, RBJPGQuality)
+                (System.Drawing.Imaging.Encoder.Quality, quality)
             Dim Eps As New System.Drawing.Imaging.EncoderParameters(1)
             Eps.Param(0) = Ep
 

@@ -94,7 +94,7 @@ Partial Public Class Form1
             ' defaults.
             If objReader.ReadLine() = "kujira200" Then
 
-                'Window Size & Loprd.Location
+                'Window Size & Location
                 Me.Left = objReader.ReadLine()
                 Me.Top = objReader.ReadLine()
                 Me.Width = objReader.ReadLine()
@@ -248,7 +248,7 @@ Partial Public Class Form1
         sw.WriteLine("kujira200")
 
 
-        'Window Size & Loprd.Location
+        'Window Size & Location
         ' A minimized window stands off screen at a placeholder size, so its normal place is kept.
         Dim place As Rectangle = If(Me.WindowState = FormWindowState.Minimized, Me.RestoreBounds, Me.Bounds)
         sw.WriteLine(place.Left)
